@@ -501,7 +501,7 @@ Partial Public Class CALNERIA
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ConfigFileName As String
         Dim BlankFile As System.IO.FileInfo
         Dim AlternateFile As System.IO.FileInfo
@@ -881,7 +881,7 @@ Partial Public Class CALNERIA
 
     End Sub
 
-    Private Sub CALNERIA_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub CALNERIA_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
         ' The port is closed before the save-on-exit, so saving doesn't depend on the controller
         ' link.

@@ -2,18 +2,6 @@ Partial Public Class CALNERIA
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Every handler here dereferences LGC, so it must be assigned before the form accepts any
-    ''' input.
-    ''' </summary>
-    Public Property LGC() As CALNERIAController
-    Public Property Config As DataSet
-
-    ''' <summary>
-    ''' Set True by btnUpdate just before it starts a read from the controller.
-    ''' </summary>
-    Public Property Updating As Boolean
-
-    ''' <summary>
     ''' Applies the landing-light state once per Start. The timer stops itself first, so it does not
     ''' tick again until started anew. Both lamps are set together from the cycle state as it stands
     ''' at tick time. Only a down cycle lights them; an up cycle or any other state leaves both off.

@@ -8,22 +8,6 @@ Partial Public Class CALNERIA
 #End Region
 
     ''' <summary>
-    ''' Each send routine clears its dirty flag right after its command is written, before the timer
-    ''' started below it runs.
-    ''' </summary>
-    Public SetPointIsDirty As Boolean
-    Public WheelsSpeedIsDirty As Boolean
-    Public Door1DelayIsDirty As Boolean
-    Public Door2DelayIsDirty As Boolean
-    Public Door3DelayIsDirty As Boolean
-    Public Door4DelayIsDirty As Boolean
-    Public Door5DelayIsDirty As Boolean
-    Public Door6DelayIsDirty As Boolean
-    Public WheelsDelayIsDirty As Boolean
-    Public LGC As CALNERIAController
-    Public Config As DataSet
-
-    ''' <summary>
     ''' Sends "U" followed by the clamped whole-number speed as two characters, low byte first. The
     ''' blank and length checks run even while mInitializing is set.
     ''' </summary>
