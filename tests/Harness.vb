@@ -120,6 +120,21 @@ Friend Class Harness
         Next
     End Sub
 
+    ''' <summary>
+    ''' The first shown form of type T, or Nothing.
+    ''' </summary>
+    Public Function Shown(Of T As Form)() As T
+        Return OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
+    End Function
+
+    ''' <summary>
+    ''' Connects from the Controller menu and waits for the parameters to be read.
+    ''' </summary>
+    Public Sub Connect()
+        Form.Menu_LGC_Connect.PerformClick()
+        Assert.True(WaitFor(Function() Shown(Of MessageForm)() IsNot Nothing), String.Join(" | ", Messages))
+    End Sub
+
     Public Function Said(ByVal Part As String) As Boolean
         Return Messages.Any(Function(m) m.Contains(Part))
     End Function
