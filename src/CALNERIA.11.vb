@@ -485,11 +485,10 @@ Partial Public Class CALNERIA
                 Exit Sub
         End Select
 
-        ' An interrupt jumps DownloadIndex to 45 and keeps the timer running instead of taking
-        ' step 40.
+        ' An interrupt jumps DownloadIndex to 40, so the next tick ends the download there.
         If mInterruptDownload Then
             'abort
-            DownloadIndex = 45
+            DownloadIndex = 40
             mInterruptDownload = False
             DownloadTimer.Start()
         Else

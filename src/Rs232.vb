@@ -99,7 +99,10 @@ Public Class Rs232
         Dim Received As Integer = 0
         Try
             Do While Received < Count
-                Received += mPort.Read(Buffer, Received, Count - Received)
+                Dim Got As Integer = mPort.Read(Buffer, Received, Count - Received)
+                ' Nothing read without a time-out means the device has gone from the port.
+                If Got = 0 Then Throw New System.IO.IOException("The port was closed by the device.")
+                Received += Got
             Loop
         Catch ex As TimeoutException
             ' Fewer bytes than asked for: InputStream holds those that came.

@@ -27,8 +27,9 @@ Friend Class Harness
     ''' </summary>
     Public Shared Sub Run(ByVal Body As Action(Of Harness))
         Dim Failure As Exception = Nothing
+        Dim h As Harness = Nothing
         Dim GuiThread As New Thread(Sub()
-                                        Dim h As New Harness
+                                        h = New Harness
                                         Try
                                             Body(h)
                                         Catch ex As Exception
@@ -41,7 +42,7 @@ Friend Class Harness
         Environment.CurrentDirectory = ProgramFolder
         GuiThread.SetApartmentState(ApartmentState.STA)
         GuiThread.Start()
-        GuiThread.Join()
+        If Not GuiThread.Join(90000) Then Throw New TimeoutException("The window did not finish: " & String.Join(" | ", h.Messages))
         If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
     End Sub
 
