@@ -28,6 +28,9 @@ Partial Public Class CALNERIA
         mConfigPath = System.IO.Path.Combine(mAppPath, "config") & System.IO.Path.DirectorySeparatorChar
         mSystemConfigFileName = "LastSavedConfig.xml"
         mUserPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        ' The help page stands beside the program.
+        mHelpPath = mAppPath & System.IO.Path.DirectorySeparatorChar
+        mSystemHelpFileName = "CALNERIAManagerHelp.html"
 
         ' Each landing light indicator stands left of its button.
         PortLandingLight = New Headlight

@@ -590,7 +590,7 @@ Partial Public Class CALNERIA
     ''' <summary>
     ''' Mode is 1-based, so Mode 1 selects operating-mode index 0.
     ''' </summary>
-    Private Sub NewProjectForm_OKd(ByVal Mode As Integer)
+    Private Sub NewProjectForm_OKd(ByVal Mode As Integer) Handles NewProjectForm.OKd
         Me.Text = "Landing Gear Controller Manager  (New Project)"
 
         ' Set first so that filling in the boxes below can't trigger the speed and delay sends.
@@ -664,9 +664,7 @@ Partial Public Class CALNERIA
         result = MsgBox("Do you want to download the new project to the controller?", MsgBoxStyle.YesNoCancel, "Download")
         Select Case result
             Case MsgBoxResult.Cancel
-                Exit Sub
             Case MsgBoxResult.No
-                Exit Sub
             Case MsgBoxResult.Yes
                 ' Menu_LGC_Send_Click runs while mInitializing is still True.
                 Menu_LGC_Send_Click(Nothing, Nothing)
@@ -674,7 +672,7 @@ Partial Public Class CALNERIA
         mInitializing = False
     End Sub
 
-    Private Sub NewProjectForm_Canceled(ByVal Mode As Integer)
+    Private Sub NewProjectForm_Canceled(ByVal Mode As Integer) Handles NewProjectForm.Canceled
         'Hide the new project form
         NewProjectForm.Hide()
     End Sub
@@ -683,7 +681,7 @@ Partial Public Class CALNERIA
     ''' An unknown Purpose changes nothing. If a parse fails, the previous limit is kept and the
     ''' form is still hidden. No case sets LowSpeedLimit or LowDelayLimit.
     ''' </summary>
-    Private Sub NewParameter_OKd(ByVal Purpose As String)
+    Private Sub NewParameter_OKd(ByVal Purpose As String) Handles ParameterInput.OKd
         Try
             Select Case Purpose
                 ' CountsPerMillisecond is stored as entered text without parsing. SendSetPoint
@@ -712,7 +710,7 @@ Partial Public Class CALNERIA
         ParameterInput.Hide()
     End Sub
 
-    Private Sub NewParameter_Canceled(ByVal Purpose As String)
+    Private Sub NewParameter_Canceled(ByVal Purpose As String) Handles ParameterInput.Canceled
         'Hide the parameter input form
         ParameterInput.Hide()
     End Sub

@@ -205,9 +205,6 @@ Partial Public Class CALNERIA
 
     Private Sub Menu_File_New_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_New.Click
 
-        AddHandler NewProjectForm.OKd, AddressOf Me.NewProjectForm_OKd
-        AddHandler NewProjectForm.Canceled, AddressOf Me.NewProjectForm_Canceled
-
         ' Both branches show the same form; being connected only changes the file name label
         ' first.
         If Connected Then
@@ -620,10 +617,8 @@ Partial Public Class CALNERIA
 
     Private Sub Menu_Options_CountsPerMillisecond_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Options_CountsPerMillisecond.Click
 
-        ' Every option menu attaches the same OK and Cancel handlers, so Purpose is what tells
+        ' Every option menu shares the same OK and Cancel handlers, so Purpose is what tells
         ' them which setting this entry is for.
-        AddHandler ParameterInput.OKd, AddressOf Me.NewParameter_OKd
-        AddHandler ParameterInput.Canceled, AddressOf Me.NewParameter_Canceled
         ParameterInput.Purpose = "CountsPerMillisecond"
         ParameterInput.lblTitle.Text = "Controller Counts" + vbCrLf + "Per Millisecond"
         ParameterInput.lblOldValueLable.Text = "Old Value"
@@ -641,8 +636,6 @@ Partial Public Class CALNERIA
 
     Private Sub Menu_Options_PositionLowLimit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Options_PositionLowLimit.Click
 
-        AddHandler ParameterInput.OKd, AddressOf Me.NewParameter_OKd
-        AddHandler ParameterInput.Canceled, AddressOf Me.NewParameter_Canceled
         ParameterInput.Purpose = "PositionLowLimit"
         ParameterInput.lblTitle.Text = "Low Position Limit"
         ParameterInput.lblOldValueLable.Text = "Old Value"
@@ -662,8 +655,6 @@ Partial Public Class CALNERIA
 
     Private Sub Menu_Options_PositionHighLimit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Options_PositionHighLimit.Click
 
-        AddHandler ParameterInput.OKd, AddressOf Me.NewParameter_OKd
-        AddHandler ParameterInput.Canceled, AddressOf Me.NewParameter_Canceled
         ParameterInput.Purpose = "PositionHighLimit"
         ParameterInput.lblTitle.Text = "High Position Limit"
         ParameterInput.lblOldValueLable.Text = "Old Value"
@@ -681,8 +672,6 @@ Partial Public Class CALNERIA
 
     Private Sub Menu_Options_SpeedHighLimit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Options_SpeedHighLimit.Click
 
-        AddHandler ParameterInput.OKd, AddressOf Me.NewParameter_OKd
-        AddHandler ParameterInput.Canceled, AddressOf Me.NewParameter_Canceled
         ParameterInput.Purpose = "SpeedHighLimit"
         ParameterInput.lblTitle.Text = "Speed Limit"
         ParameterInput.lblOldValueLable.Text = "Old Value"
@@ -701,8 +690,6 @@ Partial Public Class CALNERIA
 
     Private Sub Menu_Options_DelayHighLimit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Options_DelayHighLimit.Click
 
-        AddHandler ParameterInput.OKd, AddressOf Me.NewParameter_OKd
-        AddHandler ParameterInput.Canceled, AddressOf Me.NewParameter_Canceled
         ParameterInput.Purpose = "DelayHighLimit"
         ParameterInput.lblTitle.Text = "Delay Limit"
         ParameterInput.lblOldValueLable.Text = "Old Value"

@@ -19,6 +19,10 @@ Friend Class Harness
     ''' The button to press in each coming message box; when empty, OK, Cancel or No.
     ''' </summary>
     Public ReadOnly Answers As New Queue(Of String)
+    ''' <summary>
+    ''' The file to pick in each coming open or save dialog; when empty, Cancel.
+    ''' </summary>
+    Public ReadOnly FileAnswers As New Queue(Of String)
     Public Form As CALNERIA
     Private WithEvents Answerer As New System.Windows.Forms.Timer With {.Interval = 100}
 
@@ -40,6 +44,7 @@ Friend Class Harness
                                     End Sub)
         If Directory.Exists(Path.GetDirectoryName(ConfigFile)) Then Directory.Delete(Path.GetDirectoryName(ConfigFile), True)
         Environment.CurrentDirectory = ProgramFolder
+        GuiThread.IsBackground = True
         GuiThread.SetApartmentState(ApartmentState.STA)
         GuiThread.Start()
         If Not GuiThread.Join(90000) Then Throw New TimeoutException("The window did not finish: " & String.Join(" | ", h.Messages))
@@ -93,20 +98,37 @@ Friend Class Harness
     End Sub
 
     Private Shared Sub Raise(ByVal Target As Control, ByVal OnEvent As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {e})
+        GetType(Control).GetMethod(OnEvent, Hidden).Invoke(Target, New Object() {e})
     End Sub
 
     Public Shared Function OpenForms() As List(Of Form)
         Return Application.OpenForms.Cast(Of Form).ToList
     End Function
 
+    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    ''' <summary>
+    ''' Picks the next file answer in an open or save dialog, or cancels it when there is none.
+    ''' </summary>
+    Private Sub AnswerFileDialog(ByVal Box As Form)
+        Dim Dialog As Object = Box.GetType.GetField("owner", Hidden).GetValue(Box)
+        Dim Field = Function(Name As String) CType(GetType(FileDialog).GetField(Name, Hidden).GetValue(Dialog), Control)
+        If FileAnswers.Count = 0 Then
+            CType(Field("cancelButton"), Button).PerformClick()
+        Else
+            Field("fileNameComboBox").Text = FileAnswers.Dequeue
+            CType(Field("openSaveButton"), Button).PerformClick()
+        End If
+    End Sub
+
     ''' <summary>
     ''' Reads a message box's text, then presses the next answer's button.
     ''' </summary>
     Private Sub Answerer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Answerer.Tick
         For Each Box As Form In OpenForms()
+            If Box.GetType.Name = "DialogForm" AndAlso Box.Visible Then AnswerFileDialog(Box)
             If Box.GetType.Name <> "MessageBoxForm" OrElse Not Box.Visible Then Continue For
-            Dim Text As Object = Box.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Box)
+            Dim Text As Object = Box.GetType.GetField("msgbox_text", Hidden).GetValue(Box)
             Messages.Add(Box.Text & ": " & CStr(Text))
             Dim Wanted As New List(Of String) From {"OK", "Cancel", "No"}
             If Answers.Count > 0 Then Wanted.Insert(0, Answers.Dequeue)
