@@ -7,10 +7,6 @@ Partial Public Class CALNERIA
 #Region " Windows Form Designer generated code "
 
 
-    ''' <summary>
-    ''' Windows Forms needs a single-threaded apartment; without it the file dialogs and other
-    ''' COM-based parts fail at run time.
-    ''' </summary>
     Public Sub New()
         MyBase.New()
 
@@ -47,6 +43,10 @@ Partial Public Class CALNERIA
         mServoName1LineLocation = New Point(32, 8 + txtServo1Name.Font.Height)
     End Sub
 
+    ''' <summary>
+    ''' Windows Forms needs a single-threaded apartment; without it the file dialogs and other
+    ''' COM-based parts fail at run time.
+    ''' </summary>
     <System.STAThread()> Public Shared Sub Main()
         ' Blocks until this form closes, which ends the message loop and the program.
         System.Windows.Forms.Application.Run(New CALNERIA)

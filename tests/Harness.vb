@@ -51,6 +51,22 @@ Friend Class Harness
         If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
     End Sub
 
+    ''' <summary>
+    ''' Runs Body connected to a controller stand-in of its own, once the user has closed the
+    ''' connection message; no send may disconnect.
+    ''' </summary>
+    Public Shared Sub RunConnected(ByVal Body As Action(Of Harness, StandIn))
+        Using Lgc As New StandIn
+            Run(Sub(h)
+                    h.Start()
+                    h.Connect()
+                    h.Shown(Of MessageForm).btnOK.PerformClick()
+                    Body(h, Lgc)
+                    Assert.True(h.Form.Connected, String.Join(" | ", h.Messages))
+                End Sub)
+        End Using
+    End Sub
+
     Private Sub New()
         Answerer.Start()
     End Sub

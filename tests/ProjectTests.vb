@@ -7,17 +7,6 @@ Public Class ProjectTests
 
     Private Shared ReadOnly Scratch As String = Path.Combine(Path.GetTempPath, "lgc-tests")
 
-    Private Shared Sub Connected(ByVal Body As Action(Of Harness, StandIn))
-        Using Lgc As New StandIn
-            Harness.Run(Sub(h)
-                            h.Start()
-                            h.Connect()
-                            h.Shown(Of MessageForm).btnOK.PerformClick()
-                            Body(h, Lgc)
-                        End Sub)
-        End Using
-    End Sub
-
     ''' <summary>
     ''' Writes an executable script that records its arguments in Record, and gives its path.
     ''' </summary>
@@ -32,7 +21,7 @@ Public Class ProjectTests
 
     <Fact>
     Public Sub NewProjectFillsTheModeDefaultsAndAsksOnceToDownload()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       h.Form.Menu_File_New.PerformClick()
                       Dim Dialog As frmNewProject = h.Shown(Of frmNewProject)()
                       Assert.Equal(7, Dialog.gbMode.Controls.OfType(Of RadioButton).Count)
@@ -134,7 +123,7 @@ Public Class ProjectTests
 
     <Fact>
     Public Sub OptionsStoreClampedValuesThatTheNextSendUses()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       Dim Dialog As frmParameter = h.Form.ParameterInput
                       h.Form.Menu_Options_CountsPerMillisecond.PerformClick()
                       Assert.True(Dialog.Visible)
@@ -218,7 +207,7 @@ Public Class ProjectTests
 
     <Fact>
     Public Sub AboutShowsTheProgramAndControllerVersions()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       h.Form.Menu_Help_About.PerformClick()
                       Dim About As Splash = h.Shown(Of Splash)()
                       Assert.Equal(GetType(CALNERIA).Assembly.GetName.Version, About.Version)

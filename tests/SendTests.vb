@@ -3,29 +3,13 @@
 ''' </summary>
 Public Class SendTests
 
-    ''' <summary>
-    ''' Starts the window, connects to the stand-in, runs Body, and checks that no send disconnected.
-    ''' </summary>
-    Private Shared Sub Connected(ByVal Body As Action(Of Harness, StandIn))
-        Using Lgc As New StandIn
-            Harness.Run(Sub(h)
-                            h.Start()
-                            h.Connect()
-                            ' The user closes the connection message.
-                            h.Shown(Of MessageForm).btnOK.PerformClick()
-                            Body(h, Lgc)
-                            Assert.True(h.Form.Connected, String.Join(" | ", h.Messages))
-                        End Sub)
-        End Using
-    End Sub
-
     Private Shared Function Took(ByVal h As Harness, ByVal Lgc As StandIn, ByVal Command As String) As Boolean
         Return h.WaitFor(Function() Lgc.Received.Contains(Command))
     End Function
 
     <Fact>
     Public Sub PositionIsSentInCountsAndAcknowledged()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       h.Enter(h.Form.txtDoor1OpenPosition, "75")
                       Assert.True(Took(h, Lgc, "A 1750"))
                       Assert.Equal(Color.White, h.Form.txtDoor1OpenPosition.BackColor)
@@ -43,7 +27,7 @@ Public Class SendTests
 
     <Fact>
     Public Sub SpeedDelayAndSwitchingPointAreSent()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       h.Enter(h.Form.txtDoor3Speed, "150")
                       Assert.True(Took(h, Lgc, "Q 150"))
                       Assert.True(h.WaitFor(Function() h.Form.txtWheelsDelay.Enabled))
@@ -58,7 +42,7 @@ Public Class SendTests
 
     <Fact>
     Public Sub EntriesAreClampedToTheirLimits()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       h.Enter(h.Form.txtDoor2ClosedPosition, "150")
                       Assert.True(Took(h, Lgc, "D 2400"))
                       Assert.Equal("140", h.Form.txtDoor2ClosedPosition.Text)
@@ -81,7 +65,7 @@ Public Class SendTests
 
     <Fact>
     Public Sub BadEntriesAreRefusedAndNothingIsSent()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       h.Enter(h.Form.txtDoor1OpenPosition, "abc")
                       h.Enter(h.Form.txtDoor1Speed, "")
                       h.Enter(h.Form.txtDoor2Speed, "1000")
@@ -101,7 +85,7 @@ Public Class SendTests
 
     <Fact>
     Public Sub ModeAndWheelsSwitchAreSentFromTheirBoxes()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       Assert.False(h.Form.txtDoor2Delay.Enabled)
                       h.Form.cbOperatingMode.SelectedIndex = 5
                       Assert.True(Took(h, Lgc, "g 6"))
@@ -115,7 +99,7 @@ Public Class SendTests
 
     <Fact>
     Public Sub StartingPositionIsSent()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       h.Form.rbGearUpIP.Checked = True
                       Assert.True(Took(h, Lgc, "i 0"))
                       h.Pump(2500)
@@ -148,7 +132,7 @@ Public Class SendTests
 
     <Fact>
     Public Sub DownloadSendsEverySettingAndRestoresTheSpeeds()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       h.Form.DownloadTimer.Interval = 100
                       h.Form.txtDoor1OpenPosition.Text = "60"
                       h.Form.txtDoor4Speed.Text = "42"
@@ -172,7 +156,7 @@ Public Class SendTests
 
     <Fact>
     Public Sub CancelStopsTheDownload()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       h.Answers.Enqueue("Yes")
                       h.Form.Menu_LGC_Send.PerformClick()
                       h.Shown(Of MessageForm).btnOK.PerformClick()
@@ -186,7 +170,7 @@ Public Class SendTests
 
     <Fact>
     Public Sub GearCycleButtonsSetColoursBoxesAndLights()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       Dim Lights = h.Form.pnlManual.Controls.OfType(Of Headlight).ToList
                       h.Form.btnGearUp.PerformClick()
                       Assert.True(Took(h, Lgc, "a"))
@@ -211,7 +195,7 @@ Public Class SendTests
 
     <Fact>
     Public Sub LandingLightButtonsToggleTheirLamps()
-        Connected(Sub(h, Lgc)
+        Harness.RunConnected(Sub(h, Lgc)
                       Dim Lights = h.Form.pnlManual.Controls.OfType(Of Headlight).ToList
                       h.Form.btnPortLL.PerformClick()
                       Assert.Equal(Headlight.LampState.LampOn, Lights(0).OnState)
