@@ -36,8 +36,8 @@ Public Class Rs232
     Public Property DataBit As Integer
     Public Property WorkingMode As Mode
     ''' <summary>
-    ''' Kept for the caller; the system's own buffer holds the input, so Read is never cut short
-    ''' by it.
+    ''' The port's read buffer. The port keeps at least its own default size, so a small one never
+    ''' cuts a reply short.
     ''' </summary>
     Public Property BufferSize As Integer
 
@@ -60,6 +60,7 @@ Public Class Rs232
         Close()
         mPort = New SerialPort("COM" & Port.ToString, BaudRate, CType(Parity, System.IO.Ports.Parity), DataBit, CType(StopBit, StopBits))
         mPort.ReadTimeout = ReadTimeout
+        If BufferSize > 0 Then mPort.ReadBufferSize = BufferSize
         Try
             mPort.Open()
         Catch
