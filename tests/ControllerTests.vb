@@ -98,7 +98,7 @@ Public Class ControllerTests
                             h.Form.Menu_LGC_Restart.PerformClick()
                             h.Answers.Enqueue("OK")
                             h.Form.Menu_LGC_Restart.PerformClick()
-                            h.Pump(300)
+                            Assert.True(h.WaitFor(Function() Lgc.Received.Count >= 3))
                             Assert.Equal(New String() {"s", "=", "n"}, Lgc.Received.ToArray)
 
                             h.Answers.Enqueue("Cancel")

@@ -198,7 +198,7 @@ Public Class ProjectTests
         Harness.Run(Sub(h)
                         h.Start()
                         h.Form.Menu_Help_CALNERIA_Manager_Help.PerformClick()
-                        Assert.True(h.WaitFor(Function() File.Exists(Record)))
+                        Assert.True(h.WaitFor(Function() File.Exists(Record) AndAlso File.ReadAllText(Record).Trim <> ""))
                         Dim Page As String = File.ReadAllText(Record).Trim
                         Assert.Equal(Path.Combine(Harness.ProgramFolder, "CALNERIAManagerHelp.html"), Page)
                         Assert.Contains("Connecting", File.ReadAllText(Page))

@@ -123,6 +123,7 @@ Public Class SendTests
                             h.Form.cbEnableInputReporting.Checked = False
                             Assert.Equal("na", h.Form.txtRvcr.Text)
                             Assert.False(h.Form.btnUpdate.Enabled)
+                            Assert.True(h.WaitFor(Function() Lgc.Received.Count >= 5))
                             Assert.Equal(New String() {"s", "=", "k", "=", "l"}, Lgc.Received.ToArray)
                             h.Pump(2500)
                             Assert.True(h.Form.Connected)
@@ -204,6 +205,7 @@ Public Class SendTests
                       h.Form.btnPortLL.PerformClick()
                       Assert.Equal(Headlight.LampState.LampOff, Lights(0).OnState)
                       h.Pump(2500)
+                      Assert.True(h.WaitFor(Function() Lgc.Received.Count >= 5))
                       Assert.Equal(New String() {"s", "=", "o", "q", "p"}, Lgc.Received.ToArray)
                   End Sub)
     End Sub
@@ -227,6 +229,7 @@ Public Class SendTests
                             Click(h.Form.tbRestart)
                             h.Answers.Enqueue("Cancel")
                             Click(h.Form.tbDisconnect)
+                            Assert.True(h.WaitFor(Function() Lgc.Received.Count >= 7))
                             Assert.Equal(New String() {"s", "=", "a", "b", "c", "=", "n"}, Lgc.Received.ToArray)
                             Assert.False(h.Form.Connected)
                             Click(h.Form.tbSave)
