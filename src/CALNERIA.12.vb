@@ -460,6 +460,10 @@ Partial Public Class CALNERIA
         SendWheelsDelay()
     End Sub
 
+    Private Sub txtSetPoint_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSetPoint.DoubleClick
+        SendSetPoint()
+    End Sub
+
     ''' <summary>
     ''' The state sent comes from rbGearDownIP, not from the sender. Down sends "i" followed by
     ''' PositionTo2Chars(1); any other state sends "i" followed by PositionTo2Chars(0).

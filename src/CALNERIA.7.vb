@@ -550,10 +550,12 @@ Partial Public Class CALNERIA
     End Sub
 
     ''' <summary>
-    ''' Resets all 28 change flags: 7 speeds, 7 delays and 14 positions (open and closed for six
-    ''' doors, plus wheels down and up).
+    ''' Resets all 29 change flags: the switching point, 7 speeds, 7 delays and 14 positions (open
+    ''' and closed for six doors, plus wheels down and up).
     ''' </summary>
     Private Sub CancelIsDirties()
+        SetPointIsDirty = False
+
         Door1SpeedIsDirty = False
         Door2SpeedIsDirty = False
         Door3SpeedIsDirty = False

@@ -767,7 +767,12 @@ Partial Public Class CALNERIA
 
     Private Sub Menu_Help_Website_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Help_Website.Click
 
-        System.Diagnostics.Process.Start("http://www.minerex-automation.example/")
+        Try
+            System.Diagnostics.Process.Start("http://www.minerex-automation.example/")
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Where the system cannot open the address itself (Mono on Linux), its URL handler does.
+            System.Diagnostics.Process.Start("xdg-open", "http://www.minerex-automation.example/")
+        End Try
 
     End Sub
 

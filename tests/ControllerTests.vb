@@ -69,8 +69,10 @@ Public Class ControllerTests
                             h.Connect()
                             h.Form.txtDoor1OpenPosition.Text = "1"
                             h.Form.txtWheelsSpeed.Text = "1"
+                            h.Form.txtSetPoint.Text = "33"
                             h.Form.Menu_LGC_Read.PerformClick()
                             Assert.True(h.WaitFor(Function() h.Form.txtWheelsSpeed.Text = "150"))
+                            Assert.Equal(Color.White, h.Form.txtSetPoint.BackColor)
                             Assert.Equal("75.0", h.Form.txtDoor1OpenPosition.Text)
                             Assert.Equal("3.5", h.Form.txtWheelsDelay.Text)
                             Assert.Equal("20", h.Form.txtSetPoint.Text)

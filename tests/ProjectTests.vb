@@ -206,6 +206,19 @@ Public Class ProjectTests
     End Sub
 
     <Fact>
+    Public Sub WebsiteHandsTheAddressToTheBrowser()
+        Dim Record As String = Path.Combine(Scratch, "browser.txt")
+        Environment.SetEnvironmentVariable("BROWSER", Recorder("browser", Record))
+        Harness.Run(Sub(h)
+                        h.Start()
+                        h.Form.Menu_Help_Website.PerformClick()
+                        Assert.True(h.WaitFor(Function() File.Exists(Record) AndAlso File.ReadAllText(Record).Trim <> ""))
+                        Assert.Equal("http://www.minerex-automation.example/", File.ReadAllText(Record).Trim)
+                        Assert.True(h.Form.Visible)
+                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsTheProgramAndControllerVersions()
         Harness.RunConnected(Sub(h, Lgc)
                       h.Form.Menu_Help_About.PerformClick()

@@ -34,8 +34,10 @@ Public Class SendTests
                       h.Enter(h.Form.txtWheelsDelay, "2.5")
                       Assert.True(Took(h, Lgc, "e 25"))
                       Assert.True(h.WaitFor(Function() h.Form.txtSetPoint.Enabled))
-                      h.Enter(h.Form.txtSetPoint, "30")
-                      Assert.True(Took(h, Lgc, "f 1300"))
+                      h.Form.txtSetPoint.Text = "60"
+                      h.DoubleClick(h.Form.txtSetPoint)
+                      Assert.True(Took(h, Lgc, "f 1600"))
+                      Assert.Equal(Color.White, h.Form.txtSetPoint.BackColor)
                       Assert.True(h.WaitFor(Function() h.Form.txtSetPoint.Enabled))
                   End Sub)
     End Sub
