@@ -67,6 +67,8 @@ Public Class ControllerTests
                             Assert.True(h.WaitFor(Function() h.Said("You have to connect")))
 
                             h.Connect()
+                            ' The read checks Enable, which sends "k"; its acknowledgement comes first.
+                            Assert.True(h.WaitFor(Function() Not h.Form.LGCCommandAckTimer.Enabled))
                             h.Form.txtDoor1OpenPosition.Text = "1"
                             h.Form.txtWheelsSpeed.Text = "1"
                             h.Form.txtSetPoint.Text = "33"
