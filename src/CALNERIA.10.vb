@@ -114,9 +114,9 @@ Partial Public Class CALNERIA
 
         NotName = FileName.TrimEnd(FileExt.ToCharArray)
         NotNameLen = FileName.Length
-        ' Remove below drops the first match of the file name, so the result is whatever comes
-        ' before and after that first match.
-        NotNamePos = Name.IndexOf(FileName)
+        ' Remove below drops the last match of the file name, the one that ends the path, so the
+        ' result is whatever comes before it.
+        NotNamePos = Name.LastIndexOf(FileName)
         NamePart = Name.Substring(NotNamePos, NotNameLen)
         If NotNamePos >= 0 And NotNamePos + NotNameLen <= Name.Length Then
             DirName = Name.Remove(NotNamePos, NotNameLen)

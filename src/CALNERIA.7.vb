@@ -366,8 +366,8 @@ Partial Public Class CALNERIA
         tbRestart.Enabled = True
         tbDisconnect.Enabled = True
 
-        Menu_LGC_Connect.Enabled = True
-        tbConnect.Enabled = True
+        Menu_LGC_Connect.Enabled = False
+        tbConnect.Enabled = False
         tbRestart.Enabled = True
         Menu_LGC_Read.Enabled = True
         Menu_LGC_Send.Enabled = True
@@ -461,6 +461,7 @@ Partial Public Class CALNERIA
         tbUpLoad.Enabled = False
         tbDownLoad.Enabled = False
         tbRestart.Enabled = False
+        tbDisconnect.Enabled = False
 
         ' Connect stays enabled while disconnected. It is the only way back to the enabled state.
         Menu_LGC_Connect.Enabled = True

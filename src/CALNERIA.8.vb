@@ -25,6 +25,7 @@ Partial Public Class CALNERIA
                         .Open()
                     Catch ex As Exception
                         MsgBox("Could not open serial port at Comm " & CommPort.ToString & vbCrLf & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Comm Error")
+                        Exit Sub
                     End Try
                     SerialPort.Write(Cmd)
                     SentCmdString = Cmd

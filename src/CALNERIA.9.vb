@@ -511,13 +511,13 @@ Partial Public Class CALNERIA
     End Function
 
     ''' <summary>
-    ''' Same byte order as PositionTo2Chars. Dim value(2) allocates indexes 0 to 2, so the returned
-    ''' array has three bytes and the last stays 0.
+    ''' Same byte order as PositionTo2Chars. Dim value(1) allocates indexes 0 and 1, so the returned
+    ''' array has the two bytes.
     ''' </summary>
     Private Function PositionTo2bytes(ByVal InputValue As Int32) As Byte()
         Dim lo As Integer = 0
         Dim hi As Integer = 0
-        Dim value(2) As Byte
+        Dim value(1) As Byte
 
         Try
             lo = (InputValue And &HFF)
@@ -684,8 +684,8 @@ Partial Public Class CALNERIA
     Private Sub NewParameter_OKd(ByVal Purpose As String) Handles ParameterInput.OKd
         Try
             Select Case Purpose
-                ' CountsPerMillisecond is stored as entered text without parsing. SendSetPoint
-                ' later parses it with Integer.Parse.
+                ' CountsPerMillisecond is stored as entered text without parsing; frmParameter lets
+                ' only whole numbers through. SendSetPoint later parses it with Integer.Parse.
                 Case "CountsPerMillisecond"
                     ' moved the block transfer into the main program and make it generally available
                     LGC.Config.CountsPerMillisecond = ParameterInput.txtEntry1.Text

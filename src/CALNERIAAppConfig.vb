@@ -196,59 +196,60 @@ Public Class CALNERIAAppConfig
     End Property
 
     ''' <summary>
-    ''' Limits are stored as text. Reading parses with the current culture. Writing with "##0.#"
-    ''' keeps at most one decimal, so 12.34 is stored as "12.3" and 199.96 as "200".
+    ''' Limits are stored as text with a '.' for decimals, whatever the culture, as the defaults
+    ''' are. Writing with "##0.#" keeps at most one decimal, so 12.34 is stored as "12.3" and 199.96
+    ''' as "200".
     ''' </summary>
     Public Property LowSpeedLimit() As Decimal
         Get
-            Return Decimal.Parse(ConfigTable.Rows(3)("Value").ToString)
+            Return Decimal.Parse(ConfigTable.Rows(3)("Value").ToString, Globalization.CultureInfo.InvariantCulture)
         End Get
         Set(ByVal value As Decimal)
-            ConfigTable.Rows(3)("Value") = value.ToString("##0.#")
+            ConfigTable.Rows(3)("Value") = value.ToString("##0.#", Globalization.CultureInfo.InvariantCulture)
         End Set
     End Property
 
     Public Property HighSpeedLimit() As Decimal
         Get
-            Return Decimal.Parse(ConfigTable.Rows(4)("Value").ToString)
+            Return Decimal.Parse(ConfigTable.Rows(4)("Value").ToString, Globalization.CultureInfo.InvariantCulture)
         End Get
         Set(ByVal value As Decimal)
-            ConfigTable.Rows(4)("Value") = value.ToString("##0.#")
+            ConfigTable.Rows(4)("Value") = value.ToString("##0.#", Globalization.CultureInfo.InvariantCulture)
         End Set
     End Property
 
     Public Property LowDelayLimit() As Decimal
         Get
-            Return Decimal.Parse(ConfigTable.Rows(5)("Value").ToString)
+            Return Decimal.Parse(ConfigTable.Rows(5)("Value").ToString, Globalization.CultureInfo.InvariantCulture)
         End Get
         Set(ByVal value As Decimal)
-            ConfigTable.Rows(5)("Value") = value.ToString("##0.#")
+            ConfigTable.Rows(5)("Value") = value.ToString("##0.#", Globalization.CultureInfo.InvariantCulture)
         End Set
     End Property
 
     Public Property HighDelayLimit() As Decimal
         Get
-            Return Decimal.Parse(ConfigTable.Rows(6)("Value").ToString)
+            Return Decimal.Parse(ConfigTable.Rows(6)("Value").ToString, Globalization.CultureInfo.InvariantCulture)
         End Get
         Set(ByVal value As Decimal)
-            ConfigTable.Rows(6)("Value") = value.ToString("##0.#")
+            ConfigTable.Rows(6)("Value") = value.ToString("##0.#", Globalization.CultureInfo.InvariantCulture)
         End Set
     End Property
     Public Property LowPositionLimit() As Decimal
         Get
-            Return Decimal.Parse(ConfigTable.Rows(7)("Value").ToString)
+            Return Decimal.Parse(ConfigTable.Rows(7)("Value").ToString, Globalization.CultureInfo.InvariantCulture)
         End Get
         Set(ByVal value As Decimal)
-            ConfigTable.Rows(7)("Value") = value.ToString("##0.#")
+            ConfigTable.Rows(7)("Value") = value.ToString("##0.#", Globalization.CultureInfo.InvariantCulture)
         End Set
     End Property
 
     Public Property HighPositionLimit() As Decimal
         Get
-            Return Decimal.Parse(ConfigTable.Rows(8)("Value").ToString)
+            Return Decimal.Parse(ConfigTable.Rows(8)("Value").ToString, Globalization.CultureInfo.InvariantCulture)
         End Get
         Set(ByVal value As Decimal)
-            ConfigTable.Rows(8)("Value") = value.ToString("##0.#")
+            ConfigTable.Rows(8)("Value") = value.ToString("##0.#", Globalization.CultureInfo.InvariantCulture)
         End Set
     End Property
 

@@ -148,6 +148,7 @@ Partial Public Class CALNERIA
                 If Updating = False Then
                     ' Only give this message if we loaded from the Controller
                     mMessageForm.Show()
+                    MessageTimer.Tag = mMessageForm
                     MessageTimer.Start()
                     Me.Text = "Landing Gear Controller Manager  (Uploaded From Landing Gear Controller)"
                 End If
@@ -185,9 +186,8 @@ Partial Public Class CALNERIA
     Private Sub MessageTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MessageTimer.Tick
 
         MessageTimer.Stop()
-        ' This closes whichever form mMessageForm holds now, which may be newer than the one
-        ' that started this timer.
-        mMessageForm.Close()
+        ' This closes the form that started this timer, even when mMessageForm holds a newer one.
+        CType(MessageTimer.Tag, Form).Close()
 
     End Sub
 
@@ -274,7 +274,7 @@ Partial Public Class CALNERIA
             SaveFileDialog1.DefaultExt = "xml"
             SaveFileDialog1.Filter = "XML Files(*.xml)|*.xml|All Files(*.*)|*.*"
             SaveFileDialog1.Title = "Save LGC Settings"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             ' Save project name for end of program routine                
             mAppConfig.ConfigFileName = SaveFileDialog1.FileName
@@ -318,11 +318,22 @@ Partial Public Class CALNERIA
         OpenFileDialog1.FileName = mAppConfig.ConfigFileName
         OpenFileDialog1.Filter = "XML Files(*.xml)|*.xml|All Files(*.*)|*.*"
         OpenFileDialog1.Title = "Open LGC Settings File"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then
+            mInitializing = False
+            Exit Sub
+        End If
 
         'Put filename in txt, read the config file and open the property screen
-        Config = New DataSet("Config")
-        Config.ReadXml(OpenFileDialog1.FileName, XmlReadMode.ReadSchema)
+        ' The file is read aside first, so one that can't be read leaves the project as it was.
+        Dim Opened As New DataSet("Config")
+        Try
+            Opened.ReadXml(OpenFileDialog1.FileName, XmlReadMode.ReadSchema)
+        Catch ex As Exception
+            MsgBox("Can't open config file " + vbCrLf + ex.Message, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "File Error")
+            mInitializing = False
+            Exit Sub
+        End Try
+        Config = Opened
         mAppConfig.ConfigTable = Config.Tables.Item("AppSettings")
         LGC.Config.ConfigTable = Config.Tables.Item("ControllerSettings")
         Me.InitializeForm()
@@ -521,6 +532,7 @@ Partial Public Class CALNERIA
                 MsgBox("You have to connect to the LGC before you can read the parameters." + vbCrLf + _
                        "Click on LGC in the main menu to connect.", _
                         MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "Comm Error")
+                mInitializing = False
             End If
         End With
 

@@ -43,6 +43,8 @@ Public Class CALNERIAController
     Public Sub New(ByVal CountsPerMillisecond As Integer)
         mControllerConfig = New CALNERIAControllerConfig()
         mCountsPerMillisecond = CountsPerMillisecond
+        ' The conversions read the rate from Config, so the given rate goes there.
+        mControllerConfig.CountsPerMillisecond = CountsPerMillisecond.ToString
 
     End Sub
 
@@ -70,7 +72,7 @@ Public Class CALNERIAController
             ' Bytes 0 to 27 hold fourteen 16-bit counts, low byte first: open then closed for
             ' doors 1 to 6, then wheels down and up. For example, bytes 224 and 4 give 224 + 4 *
             ' 256 = 1248, which is 50.0 percent at 832. Each conversion parses
-            ' Config.CountsPerMillisecond again rather than using the constructor's value. Text
+            ' Config.CountsPerMillisecond again, which holds a rate given to the constructor. Text
             ' that does not parse throws into the Catch.
             Config.Door1OpenPosition = ConvertCountsToPercent(InBuffer(0) + InBuffer(1) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
 
@@ -365,6 +367,7 @@ Public Class CALNERIAController
         End Get
         Set(ByVal value As LampState)
             mPortLLState = value
+            RaiseEvent PortLLChanged(value)
         End Set
     End Property
     Public Property StbdLLState() As LampState
@@ -373,6 +376,7 @@ Public Class CALNERIAController
         End Get
         Set(ByVal value As LampState)
             mStbdLLState = value
+            RaiseEvent StbdLLChanged(value)
         End Set
     End Property
     Public Property GearCycleStatus() As CycleState
@@ -381,6 +385,7 @@ Public Class CALNERIAController
         End Get
         Set(ByVal value As CycleState)
             mGearCycleStatus = value
+            RaiseEvent GearStatusChanged(value)
 
         End Set
     End Property
@@ -413,6 +418,7 @@ Public Class CALNERIAController
 
         Set(ByVal value As Boolean)
             mInitialDown = value
+            RaiseEvent InitialDownChanged(value)
 
         End Set
     End Property

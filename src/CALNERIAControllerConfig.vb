@@ -689,8 +689,8 @@ Public Class CALNERIAControllerConfig
     End Property
 
     ''' <summary>
-    ''' Row 32, named InitialPositionDown in the table, with a default of "True". Like
-    ''' CountsPerMillisecond, setting it raises no event.
+    ''' Row 32, named InitialPositionDown in the table, with a default of "True". Setting it raises
+    ''' InitialPositionChanged.
     ''' </summary>
     Public Property InitialDown() As String
         Get
@@ -698,6 +698,7 @@ Public Class CALNERIAControllerConfig
         End Get
         Set(ByVal Value As String)
             ConfigTable.Rows(32)("Value") = Value.ToString()
+            RaiseEvent InitialPositionChanged(Value)
         End Set
     End Property
 

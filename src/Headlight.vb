@@ -67,6 +67,7 @@ Public Class Headlight
             pe.Graphics.DrawLine(pnLine, ptHighHorizBlack, ptMidHorizBlack)
             pe.Graphics.DrawLine(pnLine, ptHighHorizFront, ptMidHorizFront)
             pe.Graphics.DrawLine(pnLine, ptLowHorizBlack, ptLowHorizFront)
+            brOff.Dispose()
         ElseIf mOnState = LampState.LampOn Then
             'This is the white headlight 
             Dim brOn As New SolidBrush(Color.White) 'An On brush for the little white slice
@@ -78,7 +79,10 @@ Public Class Headlight
             pe.Graphics.DrawLine(pnLine, ptHighHorizBlack, ptMidHorizBlack)
             pe.Graphics.DrawLine(pnLine, ptHighHorizFront, ptMidHorizFront)
             pe.Graphics.DrawLine(pnLine, ptLowHorizBlack, ptLowHorizFront)
+            brOn.Dispose()
         End If
+        pnCircle.Dispose()
+        pnLine.Dispose()
     End Sub
 
     Public Property OnState() As LampState
@@ -91,6 +95,7 @@ Public Class Headlight
             ' the setter returns.
             Dim PaintArgs As PaintEventArgs = New PaintEventArgs(Me.CreateGraphics, Me.DisplayRectangle)
             Me.InvokePaint(Me, PaintArgs)
+            PaintArgs.Graphics.Dispose()
         End Set
     End Property
 

@@ -50,11 +50,12 @@ Partial Public Class frmParameter
             Case "CountsPerMillisecond"
                 Dim intEnteredValue As Integer
                 Try
-                    ' For CountsPerMillisecond a fraction such as 2.5 fails Integer.Parse and
-                    ' shows the message.
+                    ' For CountsPerMillisecond a fraction such as 2.5 fails Integer.Parse, shows the
+                    ' message and leaves the form open for another entry.
                     intEnteredValue = Integer.Parse(txtEntry1.Text)
                 Catch ex As Exception
                     MsgBox("Can't convert the entry to a number" & vbNewLine & ex.Message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OKOnly, "Invalid Entry")
+                    Exit Sub
                 End Try
 
             Case "PositionLowLimit"
@@ -72,6 +73,7 @@ Partial Public Class frmParameter
             decEnteredValue = Decimal.Parse(txtEntry1.Text)
         Catch ex As Exception
             MsgBox("Can't convert the entry to a number" & vbNewLine & ex.Message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OKOnly, "Invalid Entry")
+            Exit Sub
         End Try
 		Dim decMax As Decimal
         ' txtMaxValue and txtMinValue are labels, so the caller must fill them with plain numeric
@@ -94,8 +96,8 @@ Partial Public Class frmParameter
             MsgBox("Entry value is too small." & vbNewLine & "Minimum value will be used instead.", MsgBoxStyle.Exclamation Or MsgBoxStyle.OKOnly, "Invalid Entry")
         End If
 
-		' OKd is raised even after clamping. The form never hides or closes itself, so the handler
-		' must do so.
+		' OKd is raised even after clamping, but not after an entry that is no number. The form
+		' never hides or closes itself, so the handler must do so.
 		RaiseEvent OKd(Purpose)
 
 	End Sub

@@ -65,6 +65,8 @@ Public Class ControllerTests
                             h.Start()
                             h.Form.Menu_LGC_Read.PerformClick()
                             Assert.True(h.WaitFor(Function() h.Said("You have to connect")))
+                            h.Form.txtSetPoint.Text = "33"
+                            Assert.Equal(Color.Yellow, h.Form.txtSetPoint.BackColor)
 
                             h.Connect()
                             ' The read checks Enable, which sends "k"; its acknowledgement comes first.
@@ -90,6 +92,22 @@ Public Class ControllerTests
                             Assert.True(h.Form.txtDoor6Delay.Enabled)
                         End Sub)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ParseBufferUsesTheGivenCountRateAndTellsOfStateChanges()
+        Dim Lgc As New CALNERIAController(500)
+        Dim Changes As New List(Of String)
+        AddHandler Lgc.InitialDownChanged, Sub(Down) Changes.Add("down " & Down)
+        AddHandler Lgc.PortLLChanged, Sub(State) Changes.Add("port " & State.ToString)
+        AddHandler Lgc.StbdLLChanged, Sub(State) Changes.Add("stbd " & State.ToString)
+        AddHandler Lgc.GearStatusChanged, Sub(State) Changes.Add(State.ToString)
+        Dim Report(54) As Byte
+        Report(0) = 238 : Report(1) = 2
+        Report(46) = 1 : Report(47) = 1 : Report(48) = 1
+        Lgc.ParseBuffer(Report)
+        Assert.Equal("50.0", Lgc.Config.Door1OpenPosition)
+        Assert.Equal(New String() {"down True", "port LampOn", "stbd LampOff", "GearIsInDownCycle"}, Changes.ToArray)
     End Sub
 
     <Fact>

@@ -61,10 +61,14 @@ Public Class ProjectTests
         Directory.CreateDirectory(Scratch)
         Dim Glider As String = Path.Combine(Scratch, "Glider.xml")
         Dim Jet As String = Path.Combine(Scratch, "Jet.xml")
+        Dim Broken As String = Path.Combine(Scratch, "Broken.xml")
         File.Delete(Glider)
         File.Delete(Jet)
+        File.WriteAllText(Broken, "<Config><AppSettings>")
         Harness.Run(Sub(h)
                         h.Start()
+                        ' Cancelled dialogs save and open nothing.
+                        h.Form.Menu_File_SaveAs.PerformClick()
                         h.Form.txtServo1Name.Text = "Nose"
                         h.Form.txtDoor1OpenPosition.Text = "60"
                         h.FileAnswers.Enqueue(Glider)
@@ -80,6 +84,9 @@ Public Class ProjectTests
                         h.Form.Menu_File_Open.PerformClick()
                         Assert.Equal("60", h.Form.txtDoor1OpenPosition.Text)
                         Assert.Equal("Active Project:      Glider", h.Form.lblFileName.Text)
+                        h.Form.txtDoor1OpenPosition.Text = "65"
+                        h.Form.Menu_File_Open.PerformClick()
+                        Assert.Equal("65", h.Form.txtDoor1OpenPosition.Text)
                         h.Form.txtServo2Name.Text = "Main"
                         h.Form.Menu_File_Save.PerformClick()
                         Assert.Contains("Main", File.ReadAllText(Glider))
@@ -90,8 +97,17 @@ Public Class ProjectTests
                         Assert.Equal("Active Project:      Glider", h.Form.lblFileName.Text)
                         Assert.Equal("Nose", h.Form.txtServo1Name.Text)
                         Assert.Equal("Main", h.Form.txtServo2Name.Text)
-                        Assert.Equal("60", h.Form.txtDoor1OpenPosition.Text)
+                        Assert.Equal("65", h.Form.txtDoor1OpenPosition.Text)
                         Assert.Empty(h.Messages)
+
+                        ' A file that is not a settings file leaves the project as it was.
+                        h.FileAnswers.Enqueue(Broken)
+                        h.Form.Menu_File_Open.PerformClick()
+                        Assert.True(h.Said("Can't open config file"))
+                        h.Form.txtSetPoint.Text = "40"
+                        Assert.Equal(Color.Yellow, h.Form.txtSetPoint.BackColor)
+                        h.Form.Menu_File_Save.PerformClick()
+                        Assert.Contains("<Value>40</Value>", File.ReadAllText(Glider))
                     End Sub)
     End Sub
 
@@ -129,6 +145,10 @@ Public Class ProjectTests
                       Assert.True(Dialog.Visible)
                       Assert.Equal("1000", Dialog.lblOldValue.Text)
                       Assert.Equal("2000", Dialog.txtMaxValue.Text)
+                      Dialog.txtEntry1.Text = "1200.5"
+                      Dialog.btnOK.PerformClick()
+                      Assert.True(h.Said("Invalid Entry: Can't convert the entry to a number"))
+                      Assert.True(Dialog.Visible)
                       Dialog.txtEntry1.Text = "1200"
                       Dialog.btnOK.PerformClick()
                       Assert.False(Dialog.Visible)
@@ -156,13 +176,18 @@ Public Class ProjectTests
     <Fact>
     Public Sub OptionsRefuseNonNumbersOncePerUse()
         Harness.Run(Sub(h)
+                        ' A comma for decimals and a dot for thousands.
+                        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
                         h.Start()
                         For i As Integer = 1 To 2
                             h.Form.Menu_Options_PositionLowLimit.PerformClick()
                             h.Form.ParameterInput.txtEntry1.Text = "abc"
                             h.Form.ParameterInput.btnOK.PerformClick()
+                            Assert.True(h.Form.ParameterInput.Visible)
                         Next
-                        Assert.Equal(2, h.Messages.Where(Function(m) m.StartsWith("Entry Error: Can't convert the entry to a number.")).Count)
+                        h.Pump(300)
+                        Assert.Equal(2, h.Messages.Count)
+                        Assert.All(h.Messages, Sub(m) Assert.StartsWith("Invalid Entry: Can't convert the entry to a number", m))
                         h.Form.Menu_Options_DelayHighLimit.PerformClick()
                         Assert.Equal("20", h.Form.ParameterInput.lblOldValue.Text)
                         h.Form.ParameterInput.txtEntry1.Text = "-1"

@@ -162,6 +162,8 @@ Public Class SendTests
         Harness.RunConnected(Sub(h, Lgc)
                       h.Answers.Enqueue("Yes")
                       h.Form.Menu_LGC_Send.PerformClick()
+                      ' The connection message's timer runs out during the download and leaves its window.
+                      Assert.True(h.WaitFor(Function() Not h.Form.MessageTimer.Enabled))
                       h.Shown(Of MessageForm).btnOK.PerformClick()
                       Assert.True(h.WaitFor(Function() h.Shown(Of MessageForm)() Is Nothing AndAlso h.Form.txtDoor1Speed.Enabled))
                       Dim Count As Integer = Lgc.Received.Count
