@@ -208,7 +208,7 @@ Partial Public Class CALNERIA
     ''' <summary>
     ''' Enter sends the setpoint in the same way as the other fields.
     ''' </summary>
-    Private Sub txtSetpoint_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSetPoint.KeyPress
+    Private Sub txtSetPoint_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSetPoint.KeyPress
         Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
         If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
             SendSetPoint()

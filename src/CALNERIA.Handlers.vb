@@ -500,7 +500,7 @@ Partial Public Class CALNERIA
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CALNERIA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ConfigFileName As String
         Dim BlankFile As System.IO.FileInfo
         Dim AlternateFile As System.IO.FileInfo

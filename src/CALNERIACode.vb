@@ -815,85 +815,85 @@ Partial Public Class CALNERIA
     ''' These handlers fire on every text change, including values loaded by code, and each sets
     ''' the dirty flag for its field. None of them clears a flag.
     ''' </summary>
-    Private Sub numDoor1OpenPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor1OpenPosition.TextChanged
+    Private Sub txtDoor1OpenPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor1OpenPosition.TextChanged
 
         Door1OpenPositionIsDirty = True
 
     End Sub
 
-    Private Sub numDoor1ClosedPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor1ClosedPosition.TextChanged
+    Private Sub txtDoor1ClosedPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor1ClosedPosition.TextChanged
 
         Door1ClosedPositionIsDirty = True
 
     End Sub
 
-    Private Sub numDoor2OpenPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor2OpenPosition.TextChanged
+    Private Sub txtDoor2OpenPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor2OpenPosition.TextChanged
 
         Door2OpenPositionIsDirty = True
 
     End Sub
 
-    Private Sub numDoor2ClosedPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor2ClosedPosition.TextChanged
+    Private Sub txtDoor2ClosedPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor2ClosedPosition.TextChanged
 
         Door2ClosedPositionIsDirty = True
 
     End Sub
 
-    Private Sub numDoor3OpenPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor3OpenPosition.TextChanged
+    Private Sub txtDoor3OpenPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor3OpenPosition.TextChanged
 
         Door3OpenPositionIsDirty = True
 
     End Sub
 
-    Private Sub numDoor3ClosedPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor3ClosedPosition.TextChanged
+    Private Sub txtDoor3ClosedPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor3ClosedPosition.TextChanged
 
         Door3ClosedPositionIsDirty = True
 
     End Sub
 
-    Private Sub numDoor4OpenPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor4OpenPosition.TextChanged
+    Private Sub txtDoor4OpenPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor4OpenPosition.TextChanged
 
         Door4OpenPositionIsDirty = True
 
     End Sub
 
-    Private Sub numDoor4ClosedPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor4ClosedPosition.TextChanged
+    Private Sub txtDoor4ClosedPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor4ClosedPosition.TextChanged
 
         Door4ClosedPositionIsDirty = True
 
     End Sub
 
-    Private Sub numDoor5OpenPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor5OpenPosition.TextChanged
+    Private Sub txtDoor5OpenPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor5OpenPosition.TextChanged
 
         Door5OpenPositionIsDirty = True
 
     End Sub
 
-    Private Sub numDoor5ClosedPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor5ClosedPosition.TextChanged
+    Private Sub txtDoor5ClosedPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor5ClosedPosition.TextChanged
 
         Door5ClosedPositionIsDirty = True
 
     End Sub
 
-    Private Sub numDoor6OpenPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor6OpenPosition.TextChanged
+    Private Sub txtDoor6OpenPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor6OpenPosition.TextChanged
 
         Door6OpenPositionIsDirty = True
 
     End Sub
 
-    Private Sub numDoor6ClosedPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor6ClosedPosition.TextChanged
+    Private Sub txtDoor6ClosedPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoor6ClosedPosition.TextChanged
 
         Door6ClosedPositionIsDirty = True
 
     End Sub
 
-    Private Sub numWheelsDownPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtWheelsDownPosition.TextChanged
+    Private Sub txtWheelsDownPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtWheelsDownPosition.TextChanged
 
         WheelsDownPositionIsDirty = True
 
     End Sub
 
-    Private Sub numWheelsUpPos_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtWheelsUpPosition.TextChanged
+    Private Sub txtWheelsUpPosition_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtWheelsUpPosition.TextChanged
 
         WheelsUpPositionIsDirty = True
 
