@@ -25,183 +25,155 @@ Partial Public Class CALNERIA
     End Sub
 
     ''' <summary>
-    ''' Only Enter, Chr(13), sends this field to the controller. Every other key goes on to the text
-    ''' box, since e.Handled is never set. All position, speed and delay boxes follow this pattern,
-    ''' and a double-click on the same box sends the same value.
+    ''' Only Enter, ControlChars.Cr, sends this field to the controller. Every other key goes on to
+    ''' the text box, since e.Handled is never set. All position, speed and delay boxes follow this
+    ''' pattern, and a double-click on the same box sends the same value.
     ''' </summary>
     Private Sub txtDoor1OpenPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor1OpenPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor1OpenPosition()
         End If
     End Sub
     Private Sub txtDoor1ClosedPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor1ClosedPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor1ClosedPosition()
         End If
     End Sub
     Private Sub txtDoor2OpenPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor2OpenPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor2OpenPosition()
         End If
     End Sub
     Private Sub txtDoor2ClosedPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor2ClosedPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor2ClosedPosition()
         End If
     End Sub
     Private Sub txtDoor3OpenPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor3OpenPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor3OpenPosition()
         End If
     End Sub
     Private Sub txtDoor3ClosedPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor3ClosedPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor3ClosedPosition()
         End If
     End Sub
     Private Sub txtDoor4OpenPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor4OpenPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor4OpenPosition()
         End If
     End Sub
     Private Sub txtDoor4ClosedPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor4ClosedPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor4ClosedPosition()
         End If
     End Sub
     Private Sub txtDoor5OpenPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor5OpenPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor5OpenPosition()
         End If
     End Sub
     Private Sub txtDoor5ClosedPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor5ClosedPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor5ClosedPosition()
         End If
     End Sub
     Private Sub txtDoor6OpenPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor6OpenPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor6OpenPosition()
         End If
     End Sub
     Private Sub txtDoor6ClosedPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor6ClosedPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor6ClosedPosition()
         End If
     End Sub
 
     Private Sub txtWheelsDownPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWheelsDownPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendWheelsDownPosition()
         End If
     End Sub
     Private Sub txtWheelsUpPosition_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWheelsUpPosition.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendWheelsUpPosition()
         End If
     End Sub
 
     Private Sub txtDoor1Speed_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor1Speed.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor1Speed()
         End If
     End Sub
     Private Sub txtDoor2Speed_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor2Speed.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor2Speed()
         End If
     End Sub
     Private Sub txtDoor3Speed_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor3Speed.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor3Speed()
         End If
     End Sub
     Private Sub txtDoor4Speed_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor4Speed.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor4Speed()
         End If
     End Sub
     Private Sub txtDoor5Speed_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor5Speed.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor5Speed()
         End If
     End Sub
     Private Sub txtDoor6Speed_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor6Speed.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor6Speed()
         End If
     End Sub
     Private Sub txtWheelsSpeed_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWheelsSpeed.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendWheelsSpeed()
         End If
     End Sub
     Private Sub txtDoor1Delay_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor1Delay.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor1Delay()
         End If
     End Sub
 
     Private Sub txtDoor2Delay_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor2Delay.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor2Delay()
         End If
     End Sub
 
     Private Sub txtDoor3Delay_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor3Delay.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor3Delay()
         End If
     End Sub
 
     Private Sub txtDoor4Delay_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor4Delay.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor4Delay()
         End If
     End Sub
 
     Private Sub txtDoor5Delay_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor5Delay.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor5Delay()
         End If
     End Sub
 
     Private Sub txtDoor6Delay_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDoor6Delay.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendDoor6Delay()
         End If
     End Sub
 
     Private Sub txtWheelsDelay_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWheelsDelay.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendWheelsDelay()
         End If
     End Sub
@@ -209,8 +181,7 @@ Partial Public Class CALNERIA
     ''' Enter sends the setpoint in the same way as the other fields.
     ''' </summary>
     Private Sub txtSetPoint_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSetPoint.KeyPress
-        Dim KeyChar As Integer = AscW(e.KeyChar) ' Get the event parameter's character code.
-        If e.KeyChar = Chr(13) Then 'The Done/Enter key was pressed
+        If e.KeyChar = ControlChars.Cr Then 'The Done/Enter key was pressed
             SendSetPoint()
         End If
     End Sub

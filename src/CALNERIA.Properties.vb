@@ -75,25 +75,13 @@ Partial Public Class CALNERIA
         Dim fi As FileInfo = New FileInfo(Name)
         Dim FileName As String = fi.Name
         Dim FileExt As String = fi.Extension
-        Dim NotName As String
-        Dim NamePart As String
-        Dim NotNamePos As Integer
-        Dim NotNameLen As Integer
+        Dim BaseName As String
 
         ' Cutting off the extension by length, rather than trimming characters, keeps inner dots.
         ' "Jet.v2.lgc" becomes "Jet.v2", and a name with no extension comes back whole because
         ' Extension is then empty.
-        NotName = FileName.Substring(0, FileName.Length - FileExt.Length)
-        NotNameLen = FileName.Length
-        ' IndexOf finds the first place the file name text appears in the full path.
-        NotNamePos = Name.IndexOf(FileName)
-        NamePart = Name.Substring(NotNamePos, NotNameLen)
-        ' VB And evaluates both comparisons. That is harmless here because both are plain integer
-        ' tests.
-        If NotNamePos >= 0 And NotNamePos + NotNameLen <= Name.Length Then
-            Dim DirName As String = Name.Remove(NotNamePos, NotNameLen)
-        End If
-        Return NotName
+        BaseName = FileName.Substring(0, FileName.Length - FileExt.Length)
+        Return BaseName
     End Function
     ''' <summary>
     ''' Returns the directory part of a full path by removing the file name text from it. The
@@ -104,22 +92,17 @@ Partial Public Class CALNERIA
         ' Break apart the File Name
         Dim fi As FileInfo = New FileInfo(Name)
         Dim FileName As String = fi.Name
-        Dim FileExt As String = fi.Extension
-        Dim NotName As String
-        Dim NamePart As String
-        Dim NotNamePos As Integer
-        Dim NotNameLen As Integer
+        Dim FileNamePos As Integer
+        Dim FileNameLen As Integer
         ' Starts empty so the function returns "" whenever the range test below fails.
         Dim DirName As String = ""
 
-        NotName = FileName.TrimEnd(FileExt.ToCharArray)
-        NotNameLen = FileName.Length
+        FileNameLen = FileName.Length
         ' Remove below drops the last match of the file name, the one that ends the path, so the
         ' result is whatever comes before it.
-        NotNamePos = Name.LastIndexOf(FileName)
-        NamePart = Name.Substring(NotNamePos, NotNameLen)
-        If NotNamePos >= 0 And NotNamePos + NotNameLen <= Name.Length Then
-            DirName = Name.Remove(NotNamePos, NotNameLen)
+        FileNamePos = Name.LastIndexOf(FileName)
+        If FileNamePos >= 0 And FileNamePos + FileNameLen <= Name.Length Then
+            DirName = Name.Remove(FileNamePos, FileNameLen)
         End If
         Return DirName
     End Function
@@ -183,15 +166,14 @@ Partial Public Class CALNERIA
 #Region " Form Properties "
 
     ''' <summary>
-    ''' The port number lives in row 2 of ConfigTable, "Value" column. Inserting or reordering rows
-    ''' in that table moves the value this property reads and writes.
+    ''' The port number is kept as text in the app settings' CommPort.
     ''' </summary>
     Public Property CommPort() As Integer
         Get
             Try
                 ' Assigning to the property name sets the Get's return value. If parsing fails,
                 ' the message box is shown and the Get returns 0, the Integer default.
-                CommPort = Integer.Parse(mAppConfig.ConfigTable.Rows(2)("Value").ToString)
+                CommPort = Integer.Parse(mAppConfig.CommPort)
             Catch ex As Exception
                 MsgBox("Configuration File is corrupt." & vbCrLf & _
                         "Value for CommPort is not in the correct format", _
@@ -209,8 +191,8 @@ Partial Public Class CALNERIA
                 SerialPort.Port = Value
             End If
 
-            ' Written back to the same row the Get reads, so a later Get returns this port number.
-            mAppConfig.ConfigTable.Rows(2)("Value") = Value.ToString
+            ' Written back to the setting the Get reads, so a later Get returns this port number.
+            mAppConfig.CommPort = Value.ToString
 
             ' All port menu items are cleared first so that at most one stays checked.
             UncheckCommPorts()

@@ -49,7 +49,6 @@ Partial Public Class CALNERIA
         ' from GUI need slashes at end, no slash if three letters
         '----------------------------
         Dim myString As New StringBuilder(Cmd)
-        Dim sCmd As String
         ' Without this check, an empty Cmd would pass every length test below and an empty string
         ' would be written.
         If Cmd = "" Then Exit Sub
@@ -63,16 +62,14 @@ Partial Public Class CALNERIA
         Try
             With SerialPort
                 If .IsOpen Then
-                    sCmd = myString.ToString
-                    SerialPort.Write(sCmd)
+                    SerialPort.Write(myString.ToString)
                     SentCmdString = myString.ToString
                 Else
                     ' Here the write sits in the same Try as Open, so a failed open skips the
                     ' write and SentCmdString keeps its previous value.
                     Try
                         .Open()
-                        sCmd = myString.ToString
-                        SerialPort.Write(sCmd)
+                        SerialPort.Write(myString.ToString)
                         SentCmdString = myString.ToString
                     Catch ex As Exception
                         MsgBox("Could not open serial port at Comm " & CommPort.ToString & vbCrLf & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Comm Error")

@@ -481,12 +481,9 @@ Partial Public Class CALNERIA
     ''' 1. Bits above 15 are dropped, and -1 gives 255, 255.
     ''' </summary>
     Private Function PositionTo2Chars(ByVal InputValue As Int32) As String
-        Dim CharA As String
-        Dim CharB As String
         Dim lo As Integer = 0
         Dim hi As Integer = 0
         Dim Value As New Text.StringBuilder
-        Dim test As Integer
 
         Try
             lo = (InputValue And &HFF)
@@ -498,16 +495,7 @@ Partial Public Class CALNERIA
             Value.Append(Chr(hi))
             PositionTo2Chars = Value.ToString
         Catch ex As Exception
-            Dim errormsg As String
-            errormsg = ex.Message
-            errormsg = errormsg
         End Try
-
-        ' Rebuilds the value from the two characters. For example 44 + 1 * 256 = 300.
-        CharA = Value(0)
-        CharB = Value(1)
-        test = AscW(CharA) + AscW(CharB) * 256
-        test = test
     End Function
 
     ''' <summary>
@@ -527,13 +515,7 @@ Partial Public Class CALNERIA
             value(1) = Convert.ToByte(hi)
 
         Catch ex As Exception
-            Dim errormsg As String
-            errormsg = ex.Message
-            errormsg = errormsg
         End Try
-
-        Dim test As Integer = lo + hi * 256
-        test = test
 
         PositionTo2bytes = value
 

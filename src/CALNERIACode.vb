@@ -26,7 +26,6 @@ Partial Public Class CALNERIA
         ' Declared with an upper bound of 55, so 56 elements; the assignment from InputStream
         ' below replaces this array.
         Dim lBuffer(55) As Byte
-        Dim ByteFromLGC As Byte
 
         ' Replies are handled only when the last command sent was the read request; any other
         ' pending command leaves this tick doing nothing.
@@ -54,11 +53,6 @@ Partial Public Class CALNERIA
                        "Check connections and power", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Comm Error")
 
             Else
-
-                ' DEBUG: Let's see what we got...
-                For Each ByteFromLGC In lBuffer
-                    ByteFromLGC = ByteFromLGC
-                Next
 
                 ' Send the parameters to the controller to be parsed
                 LGC.ParseBuffer(lBuffer)
@@ -384,7 +378,7 @@ Partial Public Class CALNERIA
         For i = 1 To 8
             Select Case i
                 ' The selected port is marked in use without testing it.
-                Case Convert.ToInt16(CommPort)
+                Case CommPort
                     ' we alreay know the preferred comm port is
                     ' available and can make this assumption
                     frmCommReport.clbInUse.SetItemChecked(i - 1, True)

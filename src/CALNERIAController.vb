@@ -55,20 +55,13 @@ Public Class CALNERIAController
     ''' rethrow.
     ''' </summary>
     Public Sub ParseBuffer(ByVal InBuffer() As Byte)
-        Dim TestByte As Byte
-        Dim TestUInt16 As Byte
-        Dim TestDecimal As Decimal
+        Dim Delay As Decimal
         Dim Build As System.Text.StringBuilder
-        Dim SetPointCounts As Integer = 422
-        Dim mSetPoint As Decimal = System.Convert.ToDecimal(SetPointCounts / 100)
         Dim i As Integer
 
         Build = New System.Text.StringBuilder(5)
 
         Try
-            TestByte = CByte(InBuffer(0))
-            TestUInt16 = InBuffer(1)
-
             ' Bytes 0 to 27 hold fourteen 16-bit counts, low byte first: open then closed for
             ' doors 1 to 6, then wheels down and up. For example, bytes 224 and 4 give 224 + 4 *
             ' 256 = 1248, which is 50.0 percent at 832. Each conversion parses
@@ -76,154 +69,82 @@ Public Class CALNERIAController
             ' that does not parse throws into the Catch.
             Config.Door1OpenPosition = ConvertCountsToPercent(InBuffer(0) + InBuffer(1) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
 
-            TestByte = CByte(InBuffer(2))
-            TestUInt16 = InBuffer(3)
-
             Config.Door1ClosedPosition = ConvertCountsToPercent(InBuffer(2) + InBuffer(3) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
-
-            TestByte = CByte(InBuffer(4))
-            TestUInt16 = InBuffer(5)
 
             Config.Door2OpenPosition = ConvertCountsToPercent(InBuffer(4) + InBuffer(5) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
 
-            TestByte = CByte(InBuffer(6))
-            TestUInt16 = InBuffer(7)
-
             Config.Door2ClosedPosition = ConvertCountsToPercent(InBuffer(6) + InBuffer(7) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
-
-            TestByte = CByte(InBuffer(8))
-            TestUInt16 = InBuffer(9)
 
             Config.Door3OpenPosition = ConvertCountsToPercent(InBuffer(8) + InBuffer(9) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
 
-            TestByte = CByte(InBuffer(10))
-            TestUInt16 = InBuffer(11)
-
             Config.Door3ClosedPosition = ConvertCountsToPercent(InBuffer(10) + InBuffer(11) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
-
-            TestByte = CByte(InBuffer(12))
-            TestUInt16 = InBuffer(13)
 
             Config.Door4OpenPosition = ConvertCountsToPercent(InBuffer(12) + InBuffer(13) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
 
-            TestByte = CByte(InBuffer(14))
-            TestUInt16 = InBuffer(15)
-
             Config.Door4ClosedPosition = ConvertCountsToPercent(InBuffer(14) + InBuffer(15) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
-
-            TestByte = CByte(InBuffer(16))
-            TestUInt16 = InBuffer(17)
 
             Config.Door5OpenPosition = ConvertCountsToPercent(InBuffer(16) + InBuffer(17) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
 
-            TestByte = CByte(InBuffer(18))
-            TestUInt16 = InBuffer(19)
-
             Config.Door5ClosedPosition = ConvertCountsToPercent(InBuffer(18) + InBuffer(19) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
-
-            TestByte = CByte(InBuffer(20))
-            TestUInt16 = InBuffer(21)
 
             Config.Door6OpenPosition = ConvertCountsToPercent(InBuffer(20) + InBuffer(21) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
 
-            TestByte = CByte(InBuffer(22))
-            TestUInt16 = InBuffer(23)
-
             Config.Door6ClosedPosition = ConvertCountsToPercent(InBuffer(22) + InBuffer(23) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
-
-            TestByte = CByte(InBuffer(24))
-            TestUInt16 = InBuffer(25)
 
             Config.WheelsDownPosition = ConvertCountsToPercent(InBuffer(24) + InBuffer(25) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
 
-
-            TestByte = CByte(InBuffer(26))
-            TestUInt16 = InBuffer(27)
-
             Config.WheelsUpPosition = ConvertCountsToPercent(InBuffer(26) + InBuffer(27) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
-
-            TestByte = CByte(InBuffer(28))
 
             ' Bytes 28 to 34 are raw speeds of one byte each, 0 to 255, stored without scaling.
             Config.Door1Speed = InBuffer(28).ToString()
 
-
-            TestByte = CByte(InBuffer(29))
             Config.Door2Speed = InBuffer(29).ToString()
 
-
-            TestByte = CByte(InBuffer(30))
             Config.Door3Speed = InBuffer(30).ToString()
 
-
-            TestByte = CByte(InBuffer(31))
             Config.Door4Speed = InBuffer(31).ToString()
 
-
-            TestByte = CByte(InBuffer(32))
             Config.Door5Speed = InBuffer(32).ToString()
 
-
-            TestByte = CByte(InBuffer(33))
             Config.Door6Speed = InBuffer(33).ToString()
 
-
-            TestByte = CByte(InBuffer(34))
             Config.WheelsSpeed = InBuffer(34).ToString
 
-
-            TestByte = CByte(InBuffer(35))
             ' Bytes 35 to 41 hold delays in tenths. A byte of 25 becomes "2.5" and 0 becomes "0",
             ' so the range is 0 to 25.5.
-            TestDecimal = CDec(InBuffer(35) / 10)
+            Delay = CDec(InBuffer(35) / 10)
 
-            Config.Door1Delay = TestDecimal.ToString("#0.#")
+            Config.Door1Delay = Delay.ToString("#0.#")
 
-            TestByte = CByte(InBuffer(36))
-            TestDecimal = CDec(InBuffer(36) / 10)
+            Delay = CDec(InBuffer(36) / 10)
 
-            Config.Door2Delay = TestDecimal.ToString("#0.#")
+            Config.Door2Delay = Delay.ToString("#0.#")
 
+            Delay = CDec(InBuffer(37) / 10)
 
-            TestByte = CByte(InBuffer(37))
-            TestDecimal = CDec(InBuffer(37) / 10)
+            Config.Door3Delay = Delay.ToString("#0.#")
 
-            Config.Door3Delay = TestDecimal.ToString("#0.#")
+            Delay = CDec(InBuffer(38) / 10)
 
+            Config.Door4Delay = Delay.ToString("#0.#")
 
-            TestByte = CByte(InBuffer(38))
-            TestDecimal = CDec(InBuffer(38) / 10)
+            Delay = CDec(InBuffer(39) / 10)
 
-            Config.Door4Delay = TestDecimal.ToString("#0.#")
+            Config.Door5Delay = Delay.ToString("#0.#")
 
+            Delay = CDec(InBuffer(40) / 10)
 
-            TestByte = CByte(InBuffer(39))
-            TestDecimal = CDec(InBuffer(39) / 10)
+            Config.Door6Delay = Delay.ToString("#0.#")
 
-            Config.Door5Delay = TestDecimal.ToString("#0.#")
+            Delay = CDec(InBuffer(41) / 10)
 
-
-            TestByte = CByte(InBuffer(40))
-            TestDecimal = CDec(InBuffer(40) / 10)
-
-            Config.Door6Delay = TestDecimal.ToString("#0.#")
-
-
-            TestByte = CByte(InBuffer(41))
-            TestDecimal = CDec(InBuffer(41) / 10)
-
-            Config.WheelsDelay = TestDecimal.ToString("#0.#")
-
-            TestByte = CByte(InBuffer(42))
-            TestUInt16 = InBuffer(43)
+            Config.WheelsDelay = Delay.ToString("#0.#")
 
             ' Bytes 42 and 43 form the set point count in the same way as the positions, formatted
             ' to one decimal.
-            i = System.Convert.ToInt32(InBuffer(42) + InBuffer(43) * 256)
+            i = InBuffer(42) + InBuffer(43) * 256
             Config.SetPoint = ConvertCountsToPercent(i, Integer.Parse(Config.CountsPerMillisecond)).ToString("##0.#")
 
-
-            TestByte = CByte(InBuffer(44))
             ' Wire values 1 to 7 map to modes "0" to "6". Any other byte leaves Config.Mode
             ' unchanged. The same holds for unlisted values in the switch, initial-down, lamp,
             ' gear and reporting bytes below.
@@ -245,7 +166,6 @@ Public Class CALNERIAController
 
             End Select
 
-            TestByte = CByte(InBuffer(45))
             Select Case InBuffer(45)
                 Case 0
                     Config.WheelsSwitch = "0"
@@ -254,7 +174,6 @@ Public Class CALNERIAController
 
             End Select
 
-            TestByte = CByte(InBuffer(46))
             Select Case InBuffer(46)
                 Case 0
                     InitialDown = False
@@ -263,7 +182,6 @@ Public Class CALNERIAController
 
             End Select
 
-            TestByte = CByte(InBuffer(47))
             ' Bit 0 is the port lamp and bit 1 the starboard lamp, so a value of 3 lights both.
             Select Case InBuffer(47)
                 Case 0
@@ -280,7 +198,6 @@ Public Class CALNERIAController
                     Me.StbdLLState = LampState.LampOn
             End Select
 
-            TestByte = CByte(InBuffer(48))
             Select Case InBuffer(48)
                 Case 0
                     GearCycleStatus = CycleState.CycleNotActive
@@ -292,7 +209,6 @@ Public Class CALNERIAController
                     GearCycleStatus = CycleState.GearIsDown
             End Select
 
-            TestByte = CByte(InBuffer(49))
             Select Case InBuffer(49)
                 Case 0
                     Me.InputReportingIsEnabled = False
@@ -300,33 +216,21 @@ Public Class CALNERIAController
                     Me.InputReportingIsEnabled = True
             End Select
 
-            TestByte = CByte(InBuffer(50))
-            TestUInt16 = InBuffer(51)
             ' Bytes 50 and 51 convert in the same way as the positions.
             Me.InputChannel = ConvertCountsToPercent(InBuffer(50) + InBuffer(51) * 256, Integer.Parse(Config.CountsPerMillisecond)).ToString
 
-            TestByte = CByte(InBuffer(52))
             ' Bytes 52 to 54 are joined as dotted text, so 1, 4 and 0 give "1.4.0". The capacity
             ' of 5 is only a starting size, and the builder grows for longer numbers.
             Build.Append(InBuffer(52).ToString())
             Build.Append(".")
-            TestByte = CByte(InBuffer(53))
             Build.Append(InBuffer(53).ToString())
             Build.Append(".")
-            TestByte = CByte(InBuffer(54))
             Build.Append(InBuffer(54).ToString())
             Me.Version = Build.ToString()
 
         Catch ex As Exception
-            MsgBox("Read From LGC Failed.  " & Chr(13) & Chr(10) & ex.Message)
+            MsgBox("Read From LGC Failed.  " & vbCrLf & ex.Message)
         End Try
-
-        Dim tmp As Byte
-        i = 0
-        For Each tmp In InBuffer
-            TestByte = tmp
-            i += 1
-        Next
     End Sub
     ''' <summary>
     ''' Returns how far Counts is from CountsPerMillisecond, as a percent of CountsPerMillisecond,
@@ -336,7 +240,7 @@ Public Class CALNERIAController
     ''' </summary>
     Public Function ConvertCountsToPercent(ByVal Counts As Integer, ByVal CountsPerMillisecond As Integer) As Decimal
         Dim tmp As Decimal
-        tmp = System.Convert.ToDecimal(CDbl((Counts - CountsPerMillisecond) / CountsPerMillisecond)) * 100
+        tmp = System.Convert.ToDecimal((Counts - CountsPerMillisecond) / CountsPerMillisecond) * 100
         tmp = Decimal.Round(tmp, 1)
         Return tmp
     End Function
@@ -346,9 +250,7 @@ Public Class CALNERIAController
     ''' halves to even, and a result outside the Int32 range throws OverflowException.
     ''' </summary>
     Public Function ConvertPercentToCounts(ByVal Percent As Decimal, ByVal CountsPerMillisecond As Integer) As Integer
-        Dim tmp As Integer
-        tmp = System.Convert.ToInt32((Percent / 100) * CountsPerMillisecond + CountsPerMillisecond)
-        Return tmp
+        Return System.Convert.ToInt32((Percent / 100) * CountsPerMillisecond + CountsPerMillisecond)
     End Function
 
     Public Property Config() As CALNERIAControllerConfig
