@@ -502,8 +502,8 @@ Partial Public Class CALNERIA
 
     Private Sub CALNERIA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ConfigFileName As String
-        Dim BlankFile As System.IO.FileInfo
-        Dim AlternateFile As System.IO.FileInfo
+        Dim SystemConfigFile As System.IO.FileInfo
+        Dim ProjectFile As System.IO.FileInfo
 
         ' Set before any control is filled, so the dirty-flag setters skip the yellow highlight
         ' and the combo handlers send nothing while values load.
@@ -515,13 +515,13 @@ Partial Public Class CALNERIA
 
         'check for last config file in 'config' directory
         ConfigFileName = mConfigPath & mSystemConfigFileName
-        BlankFile = New System.IO.FileInfo(ConfigFileName)
+        SystemConfigFile = New System.IO.FileInfo(ConfigFileName)
 
         Try
             ' The system config file is read first. The file it names in
             ' mAppConfig.ConfigFileName, the last project, then replaces both tables if it exists.
             ' Otherwise the name is pointed back at the system config file.
-            If BlankFile.Exists Then
+            If SystemConfigFile.Exists Then
                 Config = New DataSet("Config")
                 ' ReadSchema pairs with the WriteSchema used when saving, so column types come
                 ' back as they were written.
@@ -529,9 +529,9 @@ Partial Public Class CALNERIA
                 Me.mAppConfig.ConfigTable = Config.Tables("AppSettings")
                 Me.LGC.Config.ConfigTable = Config.Tables("ControllerSettings")
 
-                AlternateFile = New System.IO.FileInfo(mAppConfig.ConfigFileName)
+                ProjectFile = New System.IO.FileInfo(mAppConfig.ConfigFileName)
 
-                If AlternateFile.Exists Then
+                If ProjectFile.Exists Then
 
                     Config = New DataSet("Config")
                     Config.ReadXml(mAppConfig.ConfigFileName, XmlReadMode.ReadSchema)

@@ -29,11 +29,11 @@ Partial Public Class CALNERIA
             ' fails.
             LGC.Config.WheelsSpeed = txtWheelsSpeed.Text
 
-            Dim CountsPerMinute As Short
+            Dim wheelsSpeed As Short
             Try
                 ' Int16.Parse rejects anything above 32767. The Catch below handles that and
                 ' nothing is sent.
-                CountsPerMinute = Int16.Parse(txtWheelsSpeed.Text)
+                wheelsSpeed = Int16.Parse(txtWheelsSpeed.Text)
             Catch ex As Exception
                 MsgBox("Can't convert the entry to a number." & ControlChars.NewLine & ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Entry Error")
                 Exit Sub
@@ -46,7 +46,7 @@ Partial Public Class CALNERIA
 
             Dim strValue As String
             ' For example 150 gives Chr(150) then Chr(0).
-            strValue = PositionTo2Chars(CountsPerMinute)
+            strValue = PositionTo2Chars(wheelsSpeed)
             Send("U" + strValue)
             DisableLgcControls()
 

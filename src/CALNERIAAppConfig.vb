@@ -42,7 +42,7 @@ Public Class CALNERIAAppConfig
     Public Function MakeConfigTable() As DataTable
 
 
-        Dim cmdCustDataTable As New DataTable("AppSettings")
+        Dim Table As New DataTable("AppSettings")
         'Create ID column
         Dim myDataColumn As DataColumn
         myDataColumn = New DataColumn
@@ -52,7 +52,7 @@ Public Class CALNERIAAppConfig
         myDataColumn.ReadOnly = False
         myDataColumn.Unique = False
         ' Add the Column to the DataColumnCollection.
-        cmdCustDataTable.Columns.Add(myDataColumn)
+        Table.Columns.Add(myDataColumn)
 
 
         myDataColumn = New DataColumn
@@ -63,7 +63,7 @@ Public Class CALNERIAAppConfig
         myDataColumn.ReadOnly = False
         myDataColumn.Unique = False
         ' Add the Column to the DataColumnCollection.
-        cmdCustDataTable.Columns.Add(myDataColumn)
+        Table.Columns.Add(myDataColumn)
 
 
         myDataColumn = New DataColumn
@@ -74,19 +74,19 @@ Public Class CALNERIAAppConfig
         myDataColumn.ReadOnly = False
         myDataColumn.Unique = False
         ' Add the Column to the DataColumnCollection.
-        cmdCustDataTable.Columns.Add(myDataColumn)
+        Table.Columns.Add(myDataColumn)
 
         Dim i As Integer
         ' The row count must reach index 15, the highest index any property uses.
         For i = 0 To 15
             'Make 16 rows for a 16 servo mixer
-            Dim row As Data.DataRow = cmdCustDataTable.NewRow
+            Dim row As Data.DataRow = Table.NewRow
             row("id") = i
             ' Insert the row into the table.
-            cmdCustDataTable.Rows.Add(row)
+            Table.Rows.Add(row)
         Next
 
-        Return cmdCustDataTable
+        Return Table
 
     End Function
 
@@ -95,56 +95,56 @@ Public Class CALNERIAAppConfig
     ''' positions are the contract for every property below. Moving a row here without changing its
     ''' property's index makes that property read a different setting.
     ''' </summary>
-    Public Function SetConfigToDefault(ByVal mDT As DataTable) As DataTable
-        mDT.Rows(0)("Name") = "ConfigFileName"
-        mDT.Rows(0)("Value") = "LastSavedConfig.xml"
+    Public Function SetConfigToDefault(ByVal Table As DataTable) As DataTable
+        Table.Rows(0)("Name") = "ConfigFileName"
+        Table.Rows(0)("Value") = "LastSavedConfig.xml"
 
-        mDT.Rows(1)("Name") = "SaveOnExit"
-        mDT.Rows(1)("Value") = "True"
+        Table.Rows(1)("Name") = "SaveOnExit"
+        Table.Rows(1)("Value") = "True"
 
-        mDT.Rows(2)("Name") = "CommPort"
-        mDT.Rows(2)("Value") = "1"
+        Table.Rows(2)("Name") = "CommPort"
+        Table.Rows(2)("Value") = "1"
 
-        mDT.Rows(3)("Name") = "LowSpeedLimit"
-        mDT.Rows(3)("Value") = "1"
+        Table.Rows(3)("Name") = "LowSpeedLimit"
+        Table.Rows(3)("Value") = "1"
 
-        mDT.Rows(4)("Name") = "HighSpeedLimit"
-        mDT.Rows(4)("Value") = "200"
+        Table.Rows(4)("Name") = "HighSpeedLimit"
+        Table.Rows(4)("Value") = "200"
 
-        mDT.Rows(5)("Name") = "LowDelayLimit"
-        mDT.Rows(5)("Value") = "0"
+        Table.Rows(5)("Name") = "LowDelayLimit"
+        Table.Rows(5)("Value") = "0"
 
-        mDT.Rows(6)("Name") = "HighDelayLimit"
-        mDT.Rows(6)("Value") = "20.0"
+        Table.Rows(6)("Name") = "HighDelayLimit"
+        Table.Rows(6)("Value") = "20.0"
 
-        mDT.Rows(7)("Name") = "LowPositionLimit"
-        mDT.Rows(7)("Value") = "-40"
+        Table.Rows(7)("Name") = "LowPositionLimit"
+        Table.Rows(7)("Value") = "-40"
 
-        mDT.Rows(8)("Name") = "HighPositionLimit"
-        mDT.Rows(8)("Value") = "140"
+        Table.Rows(8)("Name") = "HighPositionLimit"
+        Table.Rows(8)("Value") = "140"
 
-        mDT.Rows(9)("Name") = "Servo1Name"
-        mDT.Rows(9)("Value") = "Door 1"
+        Table.Rows(9)("Name") = "Servo1Name"
+        Table.Rows(9)("Value") = "Door 1"
 
-        mDT.Rows(10)("Name") = "Servo2Name"
-        mDT.Rows(10)("Value") = "Door 2"
+        Table.Rows(10)("Name") = "Servo2Name"
+        Table.Rows(10)("Value") = "Door 2"
 
-        mDT.Rows(11)("Name") = "Servo3Name"
-        mDT.Rows(11)("Value") = "Door 3"
+        Table.Rows(11)("Name") = "Servo3Name"
+        Table.Rows(11)("Value") = "Door 3"
 
-        mDT.Rows(12)("Name") = "Servo4Name"
-        mDT.Rows(12)("Value") = "Door 4"
+        Table.Rows(12)("Name") = "Servo4Name"
+        Table.Rows(12)("Value") = "Door 4"
 
-        mDT.Rows(13)("Name") = "Servo5Name"
-        mDT.Rows(13)("Value") = "Door 5"
+        Table.Rows(13)("Name") = "Servo5Name"
+        Table.Rows(13)("Value") = "Door 5"
 
-        mDT.Rows(14)("Name") = "Servo6Name"
-        mDT.Rows(14)("Value") = "Door 6"
+        Table.Rows(14)("Name") = "Servo6Name"
+        Table.Rows(14)("Value") = "Door 6"
 
-        mDT.Rows(15)("Name") = "Servo7Name"
-        mDT.Rows(15)("Value") = "Wheels"
+        Table.Rows(15)("Name") = "Servo7Name"
+        Table.Rows(15)("Value") = "Wheels"
 
-        Return mDT
+        Return Table
 
     End Function
 

@@ -1,10 +1,7 @@
-Imports Main.CALNERIAControllerConfig
 Imports System.Windows.Forms
 Imports System
 Imports System.Data
-Imports System.Data.OleDb
 Imports System.IO
-Imports System.XML.XPath
 
 ''' <summary>
 ''' Keeps one controller's settings as text in a 33-row Name/Value table. Every property reaches its
@@ -149,161 +146,161 @@ Public Class CALNERIAControllerConfig
     ''' reading any property, or each getter returns an empty string.
     ''' </summary>
     Public Function MakeConfigTable() As DataTable
-        Dim mColumn As DataColumn
-        Dim mRow As DataRow
-        Dim mDT As New Data.DataTable("ControllerSettings")
+        Dim Column As DataColumn
+        Dim Row As DataRow
+        Dim Table As New Data.DataTable("ControllerSettings")
         Dim i As Integer
 
-        mColumn = New Data.DataColumn()
-        mColumn.DataType = System.Type.GetType("System.Int32")
-        mColumn.ColumnName = "id"
-        mColumn.ReadOnly = False
+        Column = New Data.DataColumn()
+        Column.DataType = System.Type.GetType("System.Int32")
+        Column.ColumnName = "id"
+        Column.ReadOnly = False
         ' id is not unique. Rows are found by position in Rows, not by id, so duplicate ids would
         ' go unnoticed.
-        mColumn.Unique = False
+        Column.Unique = False
         ' Add the Column to the DataColumnCollection.
-        mDT.Columns.Add(mColumn)
+        Table.Columns.Add(Column)
 
-        mColumn = New Data.DataColumn()
-        mColumn.DataType = System.Type.GetType("System.String")
-        mColumn.ColumnName = "Name"
-        mColumn.AutoIncrement = False
-        mColumn.Caption = "Name"
-        mColumn.ReadOnly = False
-        mColumn.Unique = False
+        Column = New Data.DataColumn()
+        Column.DataType = System.Type.GetType("System.String")
+        Column.ColumnName = "Name"
+        Column.AutoIncrement = False
+        Column.Caption = "Name"
+        Column.ReadOnly = False
+        Column.Unique = False
         ' Add the column to the table.
-        mDT.Columns.Add(mColumn)
+        Table.Columns.Add(Column)
 
-        mColumn = New Data.DataColumn()
+        Column = New Data.DataColumn()
         ' Value is a String column, so positions, speeds, the "0.1" delays and "True" are all
         ' stored as text. Any parsing is up to the caller.
-        mColumn.DataType = System.Type.GetType("System.String")
-        mColumn.ColumnName = "Value"
-        mColumn.AutoIncrement = False
-        mColumn.Caption = "Value"
-        mColumn.ReadOnly = False
-        mColumn.Unique = False
+        Column.DataType = System.Type.GetType("System.String")
+        Column.ColumnName = "Value"
+        Column.AutoIncrement = False
+        Column.Caption = "Value"
+        Column.ReadOnly = False
+        Column.Unique = False
         ' Add the column to the table.
-        mDT.Columns.Add(mColumn)
+        Table.Columns.Add(Column)
 
         ' 0 To 32 is inclusive, which gives 33 rows, one per setting. Row i gets id i. Name and
         ' Value stay empty until SetConfigToDefault fills them. A new setting needs another row
         ' here, a default below and a property that uses the new index.
         For i = 0 To 32
-            mRow = mDT.NewRow()
-            mRow("id") = i
-            mDT.Rows.Add(mRow)
+            Row = Table.NewRow()
+            Row("id") = i
+            Table.Rows.Add(Row)
         Next i
 
-        Return mDT
+        Return Table
     End Function
 
     ' set default values and strings
-    Public Function SetConfigToDefault(ByVal mDT As DataTable) As DataTable
+    Public Function SetConfigToDefault(ByVal Table As DataTable) As DataTable
         ' Each index here must match the index used by the property of the same name. The Name
         ' text is a label only; moving a row without changing its property makes that property
         ' read another setting.
-        mDT.Rows(0)("Name") = "Door1OpenPosition"
-        mDT.Rows(0)("Value") = "50"
+        Table.Rows(0)("Name") = "Door1OpenPosition"
+        Table.Rows(0)("Value") = "50"
 
-        mDT.Rows(1)("Name") = "Door1ClosedPosition"
-        mDT.Rows(1)("Value") = "50"
+        Table.Rows(1)("Name") = "Door1ClosedPosition"
+        Table.Rows(1)("Value") = "50"
 
-        mDT.Rows(2)("Name") = "Door2OpenPosition"
-        mDT.Rows(2)("Value") = "50"
+        Table.Rows(2)("Name") = "Door2OpenPosition"
+        Table.Rows(2)("Value") = "50"
 
-        mDT.Rows(3)("Name") = "Door2ClosedPosition"
-        mDT.Rows(3)("Value") = "50"
+        Table.Rows(3)("Name") = "Door2ClosedPosition"
+        Table.Rows(3)("Value") = "50"
 
-        mDT.Rows(4)("Name") = "Door3OpenPosition"
-        mDT.Rows(4)("Value") = "50"
+        Table.Rows(4)("Name") = "Door3OpenPosition"
+        Table.Rows(4)("Value") = "50"
 
-        mDT.Rows(5)("Name") = "Door3ClosedPosition"
-        mDT.Rows(5)("Value") = "50"
+        Table.Rows(5)("Name") = "Door3ClosedPosition"
+        Table.Rows(5)("Value") = "50"
 
-        mDT.Rows(6)("Name") = "Door4OpenPosition"
-        mDT.Rows(6)("Value") = "50"
+        Table.Rows(6)("Name") = "Door4OpenPosition"
+        Table.Rows(6)("Value") = "50"
 
-        mDT.Rows(7)("Name") = "Door4ClosedPosition"
-        mDT.Rows(7)("Value") = "50"
+        Table.Rows(7)("Name") = "Door4ClosedPosition"
+        Table.Rows(7)("Value") = "50"
 
-        mDT.Rows(8)("Name") = "Door5OpenPosition"
-        mDT.Rows(8)("Value") = "50"
+        Table.Rows(8)("Name") = "Door5OpenPosition"
+        Table.Rows(8)("Value") = "50"
 
-        mDT.Rows(9)("Name") = "Door5ClosedPosition"
-        mDT.Rows(9)("Value") = "50"
+        Table.Rows(9)("Name") = "Door5ClosedPosition"
+        Table.Rows(9)("Value") = "50"
 
-        mDT.Rows(10)("Name") = "Door6OpenPosition"
-        mDT.Rows(10)("Value") = "50"
+        Table.Rows(10)("Name") = "Door6OpenPosition"
+        Table.Rows(10)("Value") = "50"
 
-        mDT.Rows(11)("Name") = "Door6ClosedPosition"
-        mDT.Rows(11)("Value") = "50"
+        Table.Rows(11)("Name") = "Door6ClosedPosition"
+        Table.Rows(11)("Value") = "50"
 
-        mDT.Rows(12)("Name") = "WheelsDownPosition"
-        mDT.Rows(12)("Value") = "50"
+        Table.Rows(12)("Name") = "WheelsDownPosition"
+        Table.Rows(12)("Value") = "50"
 
-        mDT.Rows(13)("Name") = "WheelsUpPosition"
-        mDT.Rows(13)("Value") = "50"
+        Table.Rows(13)("Name") = "WheelsUpPosition"
+        Table.Rows(13)("Value") = "50"
 
-        mDT.Rows(14)("Name") = "Door1Speed"
-        mDT.Rows(14)("Value") = "10"
+        Table.Rows(14)("Name") = "Door1Speed"
+        Table.Rows(14)("Value") = "10"
 
-        mDT.Rows(15)("Name") = "Door2Speed"
-        mDT.Rows(15)("Value") = "10"
+        Table.Rows(15)("Name") = "Door2Speed"
+        Table.Rows(15)("Value") = "10"
 
-        mDT.Rows(16)("Name") = "Door3Speed"
-        mDT.Rows(16)("Value") = "10"
+        Table.Rows(16)("Name") = "Door3Speed"
+        Table.Rows(16)("Value") = "10"
 
-        mDT.Rows(17)("Name") = "Door4Speed"
-        mDT.Rows(17)("Value") = "10"
+        Table.Rows(17)("Name") = "Door4Speed"
+        Table.Rows(17)("Value") = "10"
 
-        mDT.Rows(18)("Name") = "Door5Speed"
-        mDT.Rows(18)("Value") = "10"
+        Table.Rows(18)("Name") = "Door5Speed"
+        Table.Rows(18)("Value") = "10"
 
-        mDT.Rows(19)("Name") = "Door6Speed"
-        mDT.Rows(19)("Value") = "10"
+        Table.Rows(19)("Name") = "Door6Speed"
+        Table.Rows(19)("Value") = "10"
 
-        mDT.Rows(20)("Name") = "WheelsSpeed"
-        mDT.Rows(20)("Value") = "25"
+        Table.Rows(20)("Name") = "WheelsSpeed"
+        Table.Rows(20)("Value") = "25"
 
-        mDT.Rows(21)("Name") = "Door1Delay"
-        mDT.Rows(21)("Value") = "0.1"
+        Table.Rows(21)("Name") = "Door1Delay"
+        Table.Rows(21)("Value") = "0.1"
 
-        mDT.Rows(22)("Name") = "Door2Delay"
-        mDT.Rows(22)("Value") = "0.1"
+        Table.Rows(22)("Name") = "Door2Delay"
+        Table.Rows(22)("Value") = "0.1"
 
-        mDT.Rows(23)("Name") = "Door3Delay"
-        mDT.Rows(23)("Value") = "0.1"
+        Table.Rows(23)("Name") = "Door3Delay"
+        Table.Rows(23)("Value") = "0.1"
 
-        mDT.Rows(24)("Name") = "Door4Delay"
-        mDT.Rows(24)("Value") = "0.1"
+        Table.Rows(24)("Name") = "Door4Delay"
+        Table.Rows(24)("Value") = "0.1"
 
-        mDT.Rows(25)("Name") = "Door5Delay"
-        mDT.Rows(25)("Value") = "0.1"
+        Table.Rows(25)("Name") = "Door5Delay"
+        Table.Rows(25)("Value") = "0.1"
 
-        mDT.Rows(26)("Name") = "Door6Delay"
-        mDT.Rows(26)("Value") = "0.1"
+        Table.Rows(26)("Name") = "Door6Delay"
+        Table.Rows(26)("Value") = "0.1"
 
-        mDT.Rows(27)("Name") = "WheelsDelay"
-        mDT.Rows(27)("Value") = "2.5"
+        Table.Rows(27)("Name") = "WheelsDelay"
+        Table.Rows(27)("Value") = "2.5"
 
-        mDT.Rows(28)("Name") = "SetPoint"
-        mDT.Rows(28)("Value") = "50"
+        Table.Rows(28)("Name") = "SetPoint"
+        Table.Rows(28)("Value") = "50"
 
-        mDT.Rows(29)("Name") = "Mode"
-        mDT.Rows(29)("Value") = "1"
+        Table.Rows(29)("Name") = "Mode"
+        Table.Rows(29)("Value") = "1"
 
-        mDT.Rows(30)("Name") = "WheelsSwitch"
-        mDT.Rows(30)("Value") = "0"
+        Table.Rows(30)("Name") = "WheelsSwitch"
+        Table.Rows(30)("Value") = "0"
 
         ' Row 31 holds the same number as mDefaultCountsPerMillisecond.
-        mDT.Rows(31)("Name") = "CountsPerMillisecond"
-        mDT.Rows(31)("Value") = "1000"
+        Table.Rows(31)("Name") = "CountsPerMillisecond"
+        Table.Rows(31)("Value") = "1000"
 
-        mDT.Rows(32)("Name") = "InitialPositionDown"
-        mDT.Rows(32)("Value") = "True"
+        Table.Rows(32)("Name") = "InitialPositionDown"
+        Table.Rows(32)("Value") = "True"
 
-        Return mDT
+        Return Table
 
     End Function
 
