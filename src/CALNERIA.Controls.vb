@@ -366,8 +366,8 @@ Partial Public Class CALNERIA
         tbRestart.Enabled = True
         tbDisconnect.Enabled = True
 
-        Menu_LGC_Connect.Enabled = False
-        tbConnect.Enabled = False
+        Menu_LGC_Connect.Enabled = True
+        tbConnect.Enabled = True
         tbRestart.Enabled = True
         Menu_LGC_Read.Enabled = True
         Menu_LGC_Send.Enabled = True

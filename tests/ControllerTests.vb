@@ -137,15 +137,20 @@ Public Class ControllerTests
 
     <Fact>
     Public Sub SetCommIsKeptAndUsedByTheNextConnect()
-        Using Lgc As New StandIn(3)
+        Using Lgc1 As New StandIn(1), Lgc3 As New StandIn(3)
             Harness.Run(Sub(h)
                             h.Start()
+                            h.Connect()
+                            h.Shown(Of MessageForm).btnOK.PerformClick()
                             h.Form.Menu_CommPort_Comm3.PerformClick()
                             Dim Checked = {h.Form.Menu_CommPort_Comm1, h.Form.Menu_CommPort_Comm2, h.Form.Menu_CommPort_Comm3, h.Form.Menu_CommPort_Comm4,
                                            h.Form.Menu_CommPort_Comm5, h.Form.Menu_CommPort_Comm6, h.Form.Menu_CommPort_Comm7, h.Form.Menu_CommPort_Comm8}.Where(Function(m) m.Checked)
                             Assert.Equal(New MenuItem() {h.Form.Menu_CommPort_Comm3}, Checked.ToArray)
+                            ' The change closed the port; Connect must stay there to open the new one.
+                            Assert.True(h.Form.Menu_LGC_Connect.Enabled)
                             h.Connect()
                             Assert.Equal("Connected and synchronized with Landing Gear Controller at Comm 3.", h.Shown(Of MessageForm).lblMessage.Text)
+                            Assert.Equal(New String() {"s", "="}, Lgc3.Received.ToArray)
                             h.Form.Menu_File_Save.PerformClick()
                             Assert.Contains("<Value>3</Value>", File.ReadAllText(Harness.ConfigFile))
                         End Sub)
